@@ -15,7 +15,12 @@ Module Secur
     Public CodeReponse As String
     Public ForInstYN As Integer
     Private ReadOnly Cheminorg As String = Application.StartupPath
-    Private ReadOnly PassBin As String = Cheminorg + "\CleCompteur.bin"
+    Private PassBin As String = Cheminorg + "\CleCompteur.bin"
+
+    Public Sub RecupRepParent()
+        ' Sans clé à côté de l'exécutable, on prend celle du répertoire parent
+        If Not System.IO.File.Exists(PassBin) Then PassBin = System.IO.Directory.GetParent(Cheminorg).FullName + "\CleCompteur.bin"
+    End Sub
 
     Public Sub RecupCodes()
         Dim i As Integer

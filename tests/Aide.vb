@@ -1,0 +1,83 @@
+' Outils partagés des tests : chaque test d'écran tourne dans un processus fils (ce même exe lancé
+' par mono), pour que Application.StartupPath soit le dossier des tests, où la compilation copie
+' les fichiers du programme testé, et qu'un End du programme ne termine que ce processus.
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Aide
+    Dim Fils As Boolean
+    Dim FinAttendue As Boolean
+    ''' <summary>Textes des MessageBox fermées par le test, dans l'ordre.</summary>
+    Public Messages As New List(Of String)
+    ''' <summary>Réponses à donner aux MessageBox suivantes (OK quand la file est vide).</summary>
+    Public Reponses As New Queue(Of DialogResult)
+    WithEvents Fermeur As New Timer With {.Interval = 50}
+
+    Public Function Main(args() As String) As Integer
+        Fils = True
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If FinAttendue Then Console.WriteLine("#OK")
+        Dim m As MethodInfo = Assembly.GetEntryAssembly.GetType(args(0)).GetMethod(args(1))
+        Fermeur.Start()
+        Try
+            m.Invoke(Activator.CreateInstance(m.DeclaringType), Nothing)
+        Catch ex As TargetInvocationException
+            Console.WriteLine(ex.InnerException.ToString)
+            Return 1
+        End Try
+        Console.WriteLine("#OK")
+        Return 0
+    End Function
+
+    ''' <summary>Dans le processus de test, rejoue le test appelant dans un processus fils et
+    ''' vérifie qu'il a réussi ; renvoie False dans le fils, qui exécute alors le test.</summary>
+    Public Function Relance() As Boolean
+        If Fils Then Return False
+        Dim m As MethodBase = New StackFrame(1).GetMethod
+        Dim exe As String = New Uri(Assembly.GetExecutingAssembly.CodeBase).LocalPath
+        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & m.DeclaringType.FullName & " " & m.Name) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
+        Using p As Process = Process.Start(psi)
+            Dim sortie As String = p.StandardOutput.ReadToEnd
+            If Not p.WaitForExit(120000) Then p.Kill()
+            Assert.True(p.ExitCode = 0 And sortie.EndsWith("#OK" & Environment.NewLine), sortie)
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>L'action doit finir le programme par End.</summary>
+    Public Sub AttendFin(action As Action)
+        FinAttendue = True
+        action()
+        FinAttendue = False
+        Throw New Xunit.Sdk.XunitException("End attendu")
+    End Sub
+
+    Private Sub Fermeur_Tick(sender As Object, e As EventArgs) Handles Fermeur.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = If(Reponses.Count > 0, Reponses.Dequeue, DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    Const Tout As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    ''' <summary>Appelle une méthode (privée) d'un objet, ou d'un module donné par son Type.</summary>
+    Public Function Appel(o As Object, nom As String, ParamArray args() As Object) As Object
+        Dim t As Type = If(TypeOf o Is Type, DirectCast(o, Type), o.GetType)
+        Return t.GetMethod(nom, Tout).Invoke(If(TypeOf o Is Type, Nothing, o), args)
+    End Function
+
+    ''' <summary>Lit un champ (privé) d'un objet, ou d'un module donné par son Type.</summary>
+    Public Function Champ(o As Object, nom As String) As Object
+        Dim t As Type = If(TypeOf o Is Type, DirectCast(o, Type), o.GetType)
+        Return t.GetField(nom, Tout).GetValue(If(TypeOf o Is Type, Nothing, o))
+    End Function
+
+    Public Sub Fixe(o As Object, nom As String, valeur As Object)
+        Dim t As Type = If(TypeOf o Is Type, DirectCast(o, Type), o.GetType)
+        t.GetField(nom, Tout).SetValue(If(TypeOf o Is Type, Nothing, o), valeur)
+    End Sub
+End Module
