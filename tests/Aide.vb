@@ -1,6 +1,7 @@
 ' Outils partagés des tests : chaque test d'écran tourne dans un processus fils (ce même exe lancé
 ' par mono), pour que Application.StartupPath soit le dossier des tests, où la compilation copie
-' les fichiers du programme testé, et qu'un End du programme ne termine que ce processus.
+' les fichiers du programme testé (ini, images…), et qu'un End du programme ne termine que ce
+' processus.
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -8,6 +9,7 @@ Imports System.Reflection
 Public Module Aide
     Dim Fils As Boolean
     Dim FinAttendue As Boolean
+    Dim VerifFin As Action
     ''' <summary>Textes des MessageBox fermées par le test, dans l'ordre.</summary>
     Public Messages As New List(Of String)
     ''' <summary>Réponses à donner aux MessageBox suivantes (OK quand la file est vide).</summary>
@@ -16,7 +18,7 @@ Public Module Aide
 
     Public Function Main(args() As String) As Integer
         Fils = True
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If FinAttendue Then Console.WriteLine("#OK")
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Sortie
         Dim m As MethodInfo = Assembly.GetEntryAssembly.GetType(args(0)).GetMethod(args(1))
         Fermeur.Start()
         Try
@@ -29,28 +31,44 @@ Public Module Aide
         Return 0
     End Function
 
-    ''' <summary>Dans le processus de test, rejoue le test appelant dans un processus fils et
-    ''' vérifie qu'il a réussi ; renvoie False dans le fils, qui exécute alors le test.</summary>
-    Public Function Relance() As Boolean
+    ''' <summary>Dans le processus de test, joue chaque étape (par défaut le test appelant) dans un
+    ''' processus fils et vérifie qu'elle a réussi ; renvoie False dans le fils, qui exécute alors
+    ''' le test.</summary>
+    Public Function Relance(ParamArray etapes() As String) As Boolean
         If Fils Then Return False
-        Dim m As MethodBase = New StackFrame(1).GetMethod
+        Dim appelant As MethodBase = New StackFrame(1).GetMethod
+        If etapes.Length = 0 Then etapes = {appelant.Name}
         Dim exe As String = New Uri(Assembly.GetExecutingAssembly.CodeBase).LocalPath
-        Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & m.DeclaringType.FullName & " " & m.Name) With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
-        Using p As Process = Process.Start(psi)
-            Dim sortie As String = p.StandardOutput.ReadToEnd
-            If Not p.WaitForExit(120000) Then p.Kill()
-            Assert.True(p.ExitCode = 0 And sortie.EndsWith("#OK" & Environment.NewLine), sortie)
-        End Using
+        For Each etape As String In etapes
+            Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & appelant.DeclaringType.FullName & " " & etape) With {
+                .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
+            Using p As Process = Process.Start(psi)
+                Dim sortie As String = p.StandardOutput.ReadToEnd
+                If Not p.WaitForExit(120000) Then p.Kill()
+                Assert.True(p.ExitCode = 0 And sortie.EndsWith("#OK" & Environment.NewLine), etape & " : " & sortie)
+            End Using
+        Next
         Return True
     End Function
 
-    ''' <summary>L'action doit finir le programme par End.</summary>
-    Public Sub AttendFin(action As Action)
+    ''' <summary>L'action doit finir le programme par End ; verif, s'il est donné, contrôle alors ce
+    ''' que le programme a fait avant.</summary>
+    Public Sub AttendFin(action As Action, Optional verif As Action = Nothing)
+        VerifFin = verif
         FinAttendue = True
         action()
         FinAttendue = False
         Throw New Xunit.Sdk.XunitException("End attendu")
+    End Sub
+
+    Private Sub Sortie(sender As Object, e As EventArgs)
+        If Not FinAttendue Then Return
+        Try
+            If VerifFin IsNot Nothing Then VerifFin()
+            Console.WriteLine("#OK")
+        Catch ex As Exception
+            Console.WriteLine(ex.ToString)
+        End Try
     End Sub
 
     Private Sub Fermeur_Tick(sender As Object, e As EventArgs) Handles Fermeur.Tick
@@ -60,6 +78,16 @@ Public Module Aide
                 f.DialogResult = If(Reponses.Count > 0, Reponses.Dequeue, DialogResult.OK)
             End If
         Next
+    End Sub
+
+    ''' <summary>Le contrôle de ce nom dans le conteneur, à toute profondeur.</summary>
+    Public Function Ctl(conteneur As Control, nom As String) As Control
+        Return conteneur.Controls.Find(nom, True)(0)
+    End Function
+
+    ''' <summary>Un clic de l'utilisateur sur le contrôle (l'événement Click).</summary>
+    Public Sub Clic(c As Control)
+        Appel(c, "OnClick", EventArgs.Empty)
     End Sub
 
     Const Tout As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic

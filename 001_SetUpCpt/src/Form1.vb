@@ -137,9 +137,9 @@ Public Class Form1
             ' the program runs from that drive.
             Call Changedate(UniteChx & "ABF\CleCompteur.bin")
             Secur.FnWrite("AAAAAAAA") 'Desactivation du soft sans suppression
+            Dim Auto As Integer = MessageBox.Show("Votre programmme est correctement désinstallé", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If Auto = vbOK Then : End : End If
         End If
-        Dim Auto As Integer = MessageBox.Show("Votre programmme est correctement désinstallé", "", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        If Auto = vbOK Then : End : End If
     End Sub
 
 

@@ -106,9 +106,9 @@ Module Secur
         Dim SOM As Long
 
         Randomize()
-        ' creation d'un tableau random
+        ' creation d'un tableau random (253 au plus : Stringcle(PositEnr) + ForInstYN tient dans un octet)
         For j = 0 To 1024 - 1 - 6
-            Stringcle(j) = Rnd() * 255
+            Stringcle(j) = Rnd() * 253
         Next j
 
         ' initialisation des codes connnus
