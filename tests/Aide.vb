@@ -15,6 +15,15 @@ Public Module Aide
     ''' <summary>Réponses à donner aux MessageBox suivantes (OK quand la file est vide).</summary>
     Public Reponses As New Queue(Of DialogResult)
     WithEvents Fermeur As New Timer With {.Interval = 50}
+    ''' <summary>Dossier d'où lancer le fils, s'il n'est pas celui des tests : l'exe des tests y
+    ''' est copié sous un nom sans « exe », ses assemblages restent lus dans le dossier des tests.</summary>
+    Public DossierFils As String
+
+    Public ReadOnly Property DansLeFils As Boolean
+        Get
+            Return Fils
+        End Get
+    End Property
 
     Public Function Main(args() As String) As Integer
         Fils = True
@@ -39,9 +48,15 @@ Public Module Aide
         Dim appelant As MethodBase = New StackFrame(1).GetMethod
         If etapes.Length = 0 Then etapes = {appelant.Name}
         Dim exe As String = New Uri(Assembly.GetExecutingAssembly.CodeBase).LocalPath
+        Dim lance As String = exe
+        If DossierFils IsNot Nothing Then
+            lance = IO.Path.Combine(DossierFils, "Tests.bin")
+            IO.File.Copy(exe, lance, True)
+        End If
         For Each etape As String In etapes
-            Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & appelant.DeclaringType.FullName & " " & etape) With {
-                .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(exe)}
+            Dim psi As New ProcessStartInfo("mono", """" & lance & """ " & appelant.DeclaringType.FullName & " " & etape) With {
+                .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(lance)}
+            psi.EnvironmentVariables("MONO_PATH") = IO.Path.GetDirectoryName(exe)
             Using p As Process = Process.Start(psi)
                 Dim sortie As String = p.StandardOutput.ReadToEnd
                 If Not p.WaitForExit(120000) Then p.Kill()

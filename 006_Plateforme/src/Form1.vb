@@ -33,8 +33,8 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
         Cheminorg = Application.StartupPath
-        PathImage = Cheminorg & "Images\"
-        PathIni = Cheminorg & "ini\Plateforme.ini"
+        PathImage = Cheminorg & "\Images\"
+        PathIni = Cheminorg & "\ini\Plateforme.ini"
         '--------------------------------------------------
         TabPositImaAppli = Nothing
         ' Slot 0 stays unused because tiles are numbered from 1.
@@ -406,8 +406,8 @@ Public Class Form1
 
         For Each FichierND As IO.FileInfo In Fichiers
 
-            Pos = InStrRev(FichierND.ToString, "\")
-            Nomfic = Mid(FichierND.ToString, Pos + 1)
+            Pos = InStrRev(FichierND.Name, "\")
+            Nomfic = Mid(FichierND.Name, Pos + 1)
             Rencontre = False
             ' This is a case-sensitive substring test: "Outil.exe" and "exemple.txt" are listed,
             ' "OUTIL.EXE" is not.
