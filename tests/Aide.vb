@@ -95,6 +95,36 @@ Public Module Aide
         Next
     End Sub
 
+    ''' <summary>Ecrit à côté de l'exe la clé du premier lancement de SetUpCpt (non installée : les
+    ''' jeux sont en démonstration).</summary>
+    Public Sub CleDeDemonstration()
+        IO.File.Delete(IO.Path.Combine(Application.StartupPath, "CleCompteur.bin"))
+        Dim setup As Type = Assembly.LoadFrom(IO.Path.Combine(Application.StartupPath, "SetUpCpt.exe")).GetType("SetUpCpt.Form1")
+        Using f As Form = CType(Activator.CreateInstance(setup), Form)
+            f.Show()
+        End Using
+    End Sub
+
+    ''' <summary>Les appels reçus par le remplaçant de shutdown.exe (stubs/shutdown.log, à côté du
+    ''' dossier Windows que /Windows désigne).</summary>
+    Public Function Arrets() As String()
+        Dim psi As New ProcessStartInfo("readlink", "-f /Windows") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim journal As String
+        Using p As Process = Process.Start(psi)
+            journal = IO.Path.Combine(IO.Path.GetDirectoryName(p.StandardOutput.ReadLine), "shutdown.log")
+        End Using
+        Return If(IO.File.Exists(journal), IO.File.ReadAllLines(journal), New String() {})
+    End Function
+
+    ''' <summary>Attend (5 s au plus) que la condition soit vraie.</summary>
+    Public Function Attend(condition As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 50
+            If condition() Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return condition()
+    End Function
+
     ''' <summary>Le contrôle de ce nom dans le conteneur, à toute profondeur.</summary>
     Public Function Ctl(conteneur As Control, nom As String) As Control
         Return conteneur.Controls.Find(nom, True)(0)

@@ -572,11 +572,13 @@ Public Class Form1
             End If
 
             ' The check runs before the count. Clicks 1 to 11 pass; the 12th still changes its
-            ' cell, then shows the message and restarts through Init, which sets NbClik to 0
-            ' before it is incremented to 1. Right clicks count too.
+            ' cell, then shows the message and restarts the game as R.A.Z. does, with NbClik back
+            ' to 0. Right clicks count too.
             If AppliEnr = False And NbClik > NbColonnes Then
                 MessageBox.Show("Fin de l'essai", "DEMONSTRATION CASIN")
-                Init()
+                LblRazClick()
+                NbClik = 0
+                Exit Sub
             End If
             If AppliEnr = False Then
                 NbClik += 1
@@ -821,6 +823,7 @@ Public Class Form1
             Controls("TxtBoxNom").Visible = False
             Controls("CptJoker" & LigS).Text = "0"
         Next Lig
+        PartieCommencee = False
     End Sub
 
     Private Sub LblExit_Click(sender As Object, e As System.EventArgs) Handles LblExit.Click
