@@ -14,6 +14,8 @@ Public Module Aide
     Public Messages As New List(Of String)
     ''' <summary>Réponses à donner aux MessageBox suivantes (OK quand la file est vide).</summary>
     Public Reponses As New Queue(Of DialogResult)
+    ''' <summary>Appelée à chaque MessageBox, avant qu'elle soit fermée : ce que l'écran montre alors.</summary>
+    Public AuMessage As Action
     WithEvents Fermeur As New Timer With {.Interval = 50}
     ''' <summary>Dossier d'où lancer le fils, s'il n'est pas celui des tests : l'exe des tests y
     ''' est copié sous un nom sans « exe », ses assemblages restent lus dans le dossier des tests.</summary>
@@ -89,6 +91,7 @@ Public Module Aide
     Private Sub Fermeur_Tick(sender As Object, e As EventArgs) Handles Fermeur.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.Name = "MessageBoxForm" Then
+                If AuMessage IsNot Nothing Then AuMessage()
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
                 f.DialogResult = If(Reponses.Count > 0, Reponses.Dequeue, DialogResult.OK)
             End If

@@ -76,12 +76,12 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Cheminorg = Application.StartupPath
-        PathImage = Cheminorg & "Images\"
-        PathIni = Cheminorg & "ini\Snooker.ini"
-        PathClub = Cheminorg & "Clubs\"
-        PathJoueur = Cheminorg & "Joueurs\"
-        PathPays = Cheminorg & "Pays\"
-        PathLst = Cheminorg & "LstJoueurs.csv"
+        PathImage = Cheminorg & "\Images\"
+        PathIni = Cheminorg & "\ini\Snooker.ini"
+        PathClub = Cheminorg & "\Clubs\"
+        PathJoueur = Cheminorg & "\Joueurs\"
+        PathPays = Cheminorg & "\Pays\"
+        PathLst = Cheminorg & "\LstJoueurs.csv"
         ListeImages = Nothing
         ' Slots 1 to 19 are keypad images, filled by Read_pool and indexed by key number.
         ReDim ListeImages(35)
@@ -343,8 +343,8 @@ Public Class Form1
         Tablocolorbille(0) = "MultiColor.png"
         Tablocolorbille(1) = "rouge.png"
         Tablocolorbille(2) = "jaune.png"
-        Tablocolorbille(3) = "marron.png"
-        Tablocolorbille(4) = "vert.png"
+        Tablocolorbille(3) = "vert.png"
+        Tablocolorbille(4) = "marron.png"
         Tablocolorbille(5) = "bleu.png"
         Tablocolorbille(6) = "rose.png"
         Tablocolorbille(7) = "noir.png"
@@ -356,6 +356,8 @@ Public Class Form1
         LblFinPartie.Visible = False
         jouEncour = 1
         Billeajouer = 1
+        ValRest = 147
+        MemoMax = 0
         LblRest.Text = Labelrest & " 147"
         MemoTouche = 0
         TabloEntrees = 0
@@ -441,7 +443,7 @@ Public Class Form1
             BooTst = False : Exit Function
         End If
         '       Si Phase finale : On interdit autre chose que bille ajoutée ou billes de couleur
-        If Phasefinale And Valeur < 9 And Indexcolor = Valeur = False Then
+        If Phasefinale And Not Markfaute And Valeur < 9 And Indexcolor = Valeur = False Then
             BooTst = False : Exit Function
         Else
             BooTst = True
@@ -534,7 +536,9 @@ Public Class Form1
                 End If
             End If
             ' This runs before Billeajouer is toggled below, so CalculReste still sees the ball
-            ' that was just potted as the ball due.
+            ' that was just potted as the ball due. In the colours phase the potted colour is
+            ' taken in first.
+            If Phasefinale Then Cumulbillecolor += MemoTouche
             CalculReste()
             LblEncour.Text = MemotxtEncour
             ' 27 is what remains once all 15 entries are counted (147 - 120), so from here only
@@ -543,7 +547,6 @@ Public Class Form1
                 Phasefinale = True
                 Billeajouer = 2
                 Indexcolor += 1
-                Cumulbillecolor += MemoTouche
                 Affbill(Indexcolor)
             Else
                 If Billeajouer = 1 Then
@@ -583,8 +586,10 @@ Public Class Form1
             LblEncour.Text = MemotxtEncour
             Explode(MemoColEncourt, ",")
             LblEncour.BackColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
-            Billeajouer = 1
-            Affbill(1)
+            If Not Phasefinale Then
+                Billeajouer = 1
+                Affbill(1)
+            End If
             Markfaute = False
             ' Free ball is only allowed after a foul has been scored. GereFree ignores the key
             ' otherwise.
@@ -660,7 +665,7 @@ Public Class Form1
             End If
         End If
         '       Gestion fin
-        If Set1 + 1 = NbSets Or Set2 + 1 = NbSets Then
+        If CInt(LblNbSet1.Text) + CInt(LblNbSet2.Text) = NbSets Then
             AffLblFin(MemotxtFin)
             FinPartie = True
         ElseIf ValRest = 0 Then
@@ -672,7 +677,6 @@ Public Class Form1
         LblFinPartie.Visible = True
         LblFinPartie.Text = messtr
         LblFinPartie.BringToFront()
-        FinPartie = True
     End Sub
 
     Private Sub CalculReste()
@@ -710,6 +714,8 @@ Public Class Form1
         LblBestSer2.Text = MemotxtBest
         TabloEntrees = 0
         Billeajouer = 1
+        ValRest = 147
+        MemoMax = 0
         LblRest.Text = Labelrest & " 147"
         LblEncour.Text = "0"
         LblFinPartie.Visible = False
@@ -746,9 +752,13 @@ Public Class Form1
         Else
             jouEncour = 1
         End If
-        ' A change of turn ends the break and puts a red back as the ball due.
+        ' A change of turn ends the break and, outside the colours phase, puts a red back as the
+        ' ball due.
         MemoMax = 0
-        Indexcolor = 1
+        If Not Phasefinale Then
+            Indexcolor = 1
+            Billeajouer = 1
+        End If
         Affbill(Indexcolor)
         PositBille()
         LiberFree(False)
@@ -898,7 +908,7 @@ Public Class Form1
     End Sub
 
     Private Sub PictBi_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-
+        RecupValeur(CInt(CType(sender, PictureBox).Name))
     End Sub
 
     Private Sub ConstruitClavier()
