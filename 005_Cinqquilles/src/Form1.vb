@@ -73,12 +73,12 @@ Partial Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Cheminorg = Application.StartupPath
-        PathImage = Cheminorg + "Images\"
-        PathIni = Cheminorg + "ini\Cinqquilles.ini"
-        PathClub = Cheminorg + "Clubs\"
-        PathJoueur = Cheminorg + "Joueurs\"
-        PathPays = Cheminorg + "Pays\"
-        PathLst = Cheminorg + "LstJoueurs.csv"
+        PathImage = Cheminorg + "\Images\"
+        PathIni = Cheminorg + "\ini\Cinqquilles.ini"
+        PathClub = Cheminorg + "\Clubs\"
+        PathJoueur = Cheminorg + "\Joueurs\"
+        PathPays = Cheminorg + "\Pays\"
+        PathLst = Cheminorg + "\LstJoueurs.csv"
         ListeImages = Nothing
         ' There are 36 slots (0 to 35) filled by the IMAGE keys. Slot 25 and slots 32 to 35 are
         ' never set by the ini.
@@ -908,6 +908,7 @@ Partial Public Class Form1
     End Sub
     Private Sub PictNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim ImCho As PictureBox
+        If LblFinPartie.Visible Then Exit Sub
         ImCho = CType(sender, PictureBox)
         ' On s'occupe des valeurs de valeurs
         If CInt(ImCho.Name) < 17 Then
@@ -920,6 +921,7 @@ Partial Public Class Form1
                     FlagMoins = True
                 Case "18" ' clear
                     LblEncours.Text = "0"
+                    SerieComposee = ""
                 Case "19" ' etoile
                     ' Tirage au sort on inverse le servant
                     If jouEncour = 1 Then
@@ -1001,6 +1003,7 @@ Partial Public Class Form1
         If (Scor + Sens) > 16 And Not (AppliEnr1) Then
             MessageBox.Show("Fin de l'essai", "DEMONSTRATION CINQQUILLES")
             Init()
+            Exit Sub
         End If
         ' on teste si c'est un set gagnant si le score = nombre de points à atteindre
         Dim RepResult As Integer
@@ -1161,6 +1164,7 @@ Partial Public Class Form1
             Case 14
             Case 21
                 LblEncours.Text = "0"
+                SerieComposee = ""
             Case 22
                 ToucheSlash()
             Case 23
@@ -1214,6 +1218,11 @@ Partial Public Class Form1
         End Select
     End Sub
     Private Sub ZeroScore()
+        ' Les scores du set en cours repartent de zero, comme a la validation d'un set
+        LblScore1.Text = "00"
+        LblScore2.Text = "00"
+        LblMoy1.Text = String.Format(Formatmoy3, 0)
+        LblMoy2.Text = String.Format(Formatmoy3, 0)
     End Sub
     Private Sub ColorEncours()
         If FlagMoins Then
