@@ -500,6 +500,7 @@ Public Class Form1
     End If
     ' Each digit resets the idle count that Timer1_Tick checks before it validates on its own.
     CompteurLatence = 0
+    Timer1.Start()
     SerieComposee &= Chiffre
 
     If Corrige = "" Then
@@ -736,6 +737,8 @@ Public Class Form1
 
   Private Sub Validation()
 
+    ' A validation by hand ends the wait for the automatic one.
+    Timer1.Stop()
     Sttrig = JoueurEnCours.ToString.Trim
     Sttrig2 = ModJeuActif(JoueurEnCours).ToString.Trim
     Dim Points As Integer
@@ -941,6 +944,8 @@ Public Class Form1
           JoueurEnCours = 2
           MemodeuxFin = True
           FlagFinish = False
+          ImgBlanc.Visible = False
+          ImgJaune.Visible = True
         Else
           FlagFinish = True
         End If
