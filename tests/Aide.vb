@@ -79,6 +79,10 @@ Public Module Aide
     End Sub
 
     Private Sub Sortie(sender As Object, e As EventArgs)
+        ' Un clavier visuel resté ouvert garderait la sortie du fils, et le test attendrait.
+        For Each p As Process In Process.GetProcessesByName("osk")
+            p.Kill()
+        Next
         If Not FinAttendue Then Return
         Try
             If VerifFin IsNot Nothing Then VerifFin()

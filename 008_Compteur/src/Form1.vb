@@ -177,15 +177,6 @@ Public Class Form1
             Me.Controls("LblTitre" & Sttrig).Visible = False
         Next
 
-        ' The player count comes from LblScore2's visibility as left by the settings file. The
-        ' designer hides it, so there are two players unless the file shows it.
-        If LblScore2.Visible Then
-            NbJoueurs = 3
-        Else
-            NbJoueurs = 2
-            Me.Controls("InfoTitre2").Visible = False
-        End If
-
         CboFlag.Items.Clear()
         Dim Dd As New IO.DirectoryInfo(PathFlag)
         Dim Ary As IO.FileInfo() = Dd.GetFiles()
@@ -261,6 +252,15 @@ Public Class Form1
         SelectCadre(1)
 
         Me.Visible = True
+        ' The player count comes from LblScore2's visibility as left by the settings file, read
+        ' once the form shows again (a control of a hidden form reads not visible). The designer
+        ' hides it, so there are two players unless the file shows it.
+        If LblScore2.Visible Then
+            NbJoueurs = 3
+        Else
+            NbJoueurs = 2
+            Me.Controls("InfoTitre2").Visible = False
+        End If
         Me.Focus()
     End Sub
 
@@ -1115,6 +1115,7 @@ Public Class Form1
 
             If Not Me.Controls("LblTitre1").Enabled Then
 
+                DrawLblTitre()
                 For I As UInt32 = 1 To 3
                     If I = 2 And NbJoueurs = 2 Then I = 3
 
@@ -1184,8 +1185,8 @@ Public Class Form1
             ' W1 equals W3 when at most one earlier innings had a nonzero run.
             If W1 = W3 Then
                 If Histoscore(ScoMod, NombreReprises) < W1 Then
-                    Me.Controls("LblSerie" & Sttrig).Text = (Wsco).ToString.Trim
-                    MaxSeri(ScoMod) = Wsco
+                    Me.Controls("LblSerie" & Sttrig).Text = (W1).ToString.Trim
+                    MaxSeri(ScoMod) = W1
                 End If
             End If
         End If
@@ -1404,6 +1405,7 @@ Public Class Form1
         If TempsChau = UBound(LesTemps) Then TempsChau = 0
         TempsChau += 1
         LblTemps.Text = LesTemps(TempsChau)
+        TanEchauff = LesTemps(TempsChau)
     End Sub
 
     Private Sub ImgNoms_Click(sender As System.Object, e As System.EventArgs) Handles ImgNoms.Click
