@@ -352,11 +352,9 @@ Public Class Form1
         Dim fileNameJ As ReadOnlyCollection(Of String)
         fileNameJ = My.Computer.FileSystem.GetFiles(PathJ, FileIO.SearchOption.SearchTopLevelOnly, "*.*")
         For Each foundFile As String In fileNameJ
-            Dim PosDeb As Integer
             Dim Nom As String
             NomEtPath = foundFile
-            PosDeb = InStrRev(NomEtPath, "\")
-            Nom = Mid(NomEtPath, PosDeb + 1)
+            Nom = RetourNom(NomEtPath)
             CboimaJ1.Items.Add(Nom)
             CboimaJ2.Items.Add(Nom)
             CboimaJ3.Items.Add(Nom)
@@ -528,14 +526,12 @@ Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Returns the text after the last backslash, or the whole string if there is none. For
-    ''' example, "C:\x\Clubs\a.png" gives "a.png".
+    ''' Returns the file name at the end of a path given by GetFiles, with the separator of the
+    ''' system it runs on. For example, "C:\x\Clubs\a.png" gives "a.png".
     ''' </summary>
     Private Function RetourNom(ByVal ChnPath As String) As String
-        Dim PosDeb As Integer
         Dim Nom As String
-        PosDeb = InStrRev(ChnPath, "\")
-        Nom = Mid(ChnPath, PosDeb + 1)
+        Nom = IO.Path.GetFileName(ChnPath)
         Return Nom
     End Function
     Private Sub ImgTirage_Click(sender As Object, e As EventArgs) Handles ImgTirage.Click

@@ -386,6 +386,7 @@ Public Class Form2
             FlagChronoTO = False 'pour pas que le :hrono TO ne continue apres la fin du match
             ' JoueurEnCours stays 4 here; the next Validation wraps it back to 1.
             StatutdePartie = 0
+            If FlagTmpo Then RetourScore()
             Form1.savescore()
         Else
             If JoueurEnCours = 4 Then
@@ -427,6 +428,8 @@ Public Class Form2
     ''' </summary>
     Private Sub EvoScore(ByVal IncDecScore As Integer)
         'methode d'affectation du score : IncDecScore: variable significative 1--> increment inc -1 --> decrement
+        ' Les totaux reviennent avant une nouvelle évolution, si la précédente est encore affichée
+        If FlagTmpo Then RetourScore()
         'si le score est vide on l'initialise à 0
         If LblScore1.Text = "" Then LblScore1.Text = "0"
         If LblScore2.Text = "" Then LblScore2.Text = "0"
@@ -637,7 +640,7 @@ Public Class Form2
         End Select
         Timeoutdispo(JoueurEnCours) -= 1
         'controle : si les to=0 pas d autre choix que de passer au joueur suivant si on en etait encore aux timeout regle
-        If Timeoutdispo(JoueurEnCours) = 0 Then Validation()
+        If Timeoutdispo(JoueurEnCours) <= 0 Then Validation()
     End Sub
     ''' <summary>
     ''' Places the five timeout images of each player from LocTO and SizTO, spaced by the image size
