@@ -132,6 +132,17 @@ Public Module Aide
         Return condition()
     End Function
 
+    ''' <summary>Frappe au clavier ; « E » est Entrée, « X » Echap et « B » Retour arrière.</summary>
+    Public Sub Tape(f As Form, touches As String)
+        For Each c As Char In touches
+            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), If(c = "X"c, ChrW(27), If(c = "B"c, ChrW(8), c)))))
+        Next
+    End Sub
+
+    Public Function Texte(c As Control, nom As String) As String
+        Return Ctl(c, nom).Text
+    End Function
+
     ''' <summary>Le contrôle de ce nom dans le conteneur, à toute profondeur.</summary>
     Public Function Ctl(conteneur As Control, nom As String) As Control
         Return conteneur.Controls.Find(nom, True)(0)

@@ -7,17 +7,6 @@ Public Class MatchTests
         Return f
     End Function
 
-    ''' <summary>Frappe au clavier ; « E » est Entrée et « X » Echap.</summary>
-    Private Sub Tape(f As Form, touches As String)
-        For Each c As Char In touches
-            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), If(c = "X"c, ChrW(27), c))))
-        Next
-    End Sub
-
-    Private Function Texte(f As Form, nom As String) As String
-        Return Ctl(f, nom).Text
-    End Function
-
     Private Function Pave(f As Form) As Control
         Return f.Controls.OfType(Of TableLayoutPanel).First
     End Function

@@ -30,13 +30,6 @@ Public Class PartieTests
         Return Defaut("Form2")
     End Function
 
-    ''' <summary>Frappe au clavier ; « E » est Entrée et « B » Retour arrière.</summary>
-    Private Sub Tape(f As Form, touches As String)
-        For Each c As Char In touches
-            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), If(c = "B"c, ChrW(8), c))))
-        Next
-    End Sub
-
     Private Function Scores(f As Form) As String
         Return String.Join(",", Enumerable.Range(1, 4).Select(Function(i) Ctl(f, "LblScore" & i).Text))
     End Function

@@ -8,13 +8,6 @@ Public Class MatchTests
         Return f
     End Function
 
-    ''' <summary>Frappe au clavier ; « E » est Entrée.</summary>
-    Private Sub Tape(f As Form, touches As String)
-        For Each c As Char In touches
-            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), c)))
-        Next
-    End Sub
-
     ''' <summary>Touches du clavier standard, nommées ligne puis colonne (51 = « 1 », 54 = OK).</summary>
     Private Sub Standard(f As Form, ParamArray touches() As String)
         For Each t As String In touches
@@ -28,10 +21,6 @@ Public Class MatchTests
             Clic(Ctl(f.Controls.OfType(Of TableLayoutPanel).First, t))
         Next
     End Sub
-
-    Private Function Texte(f As Form, nom As String) As String
-        Return Ctl(f, nom).Text
-    End Function
 
     Private Sub Seconde(f As Form, minuterie As String)
         Appel(f, minuterie & "_Tick", Nothing, EventArgs.Empty)
@@ -124,10 +113,6 @@ Public Class MatchTests
         Assert.Equal("0,000", Texte(f, "LblMoy1"))
         Assert.True(Ctl(f, "LblFinPartie").Visible)   ' un seul set
     End Sub
-
-    Private Function Texte(c As Control, nom As String) As String
-        Return Ctl(c, nom).Text
-    End Function
 
     <Fact>
     Public Sub Le_match_finit_apres_tous_les_sets_et_tous_les_claviers_s_arretent()

@@ -8,17 +8,6 @@ Public Class PartieTests
         Return f
     End Function
 
-    ''' <summary>Frappe au clavier ; « E » est Entrée.</summary>
-    Private Sub Tape(f As Form, touches As String)
-        For Each c As Char In touches
-            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), c)))
-        Next
-    End Sub
-
-    Private Function Texte(f As Form, nom As String) As String
-        Return Ctl(f, nom).Text
-    End Function
-
     Private Sub ClicDroit(c As Control)
         Appel(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
     End Sub

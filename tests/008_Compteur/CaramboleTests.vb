@@ -12,17 +12,6 @@ Public Class CaramboleTests
         Return f
     End Function
 
-    ''' <summary>Frappe au clavier ; « E » est Entrée.</summary>
-    Private Sub Tape(f As Form, touches As String)
-        For Each c As Char In touches
-            Appel(f, "OnKeyPress", New KeyPressEventArgs(If(c = "E"c, ChrW(13), c)))
-        Next
-    End Sub
-
-    Private Function Texte(f As Form, nom As String) As String
-        Return Ctl(f, nom).Text
-    End Function
-
     Private Sub Souris(c As Control, bouton As MouseButtons)
         Appel(c, "OnMouseDown", New MouseEventArgs(bouton, 1, 5, 5, 0))
     End Sub
