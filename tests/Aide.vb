@@ -2,7 +2,6 @@
 ' par mono), pour que Application.StartupPath soit le dossier des tests, où la compilation copie
 ' les fichiers du programme testé (ini, images…), et qu'un End du programme ne termine que ce
 ' processus.
-Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,11 +1,9 @@
-Imports System.IO
-
 Public Class GerIni
     ' Ecrit "Cle = Valeur" dans la section du fichier ini : remplace la valeur de la clé si elle
     ' existe, sinon ajoute la ligne en fin de section, sinon ajoute la section en fin de fichier.
     Public Sub SetCle(ByVal Fichier As String, ByVal Section As String, ByVal Cle As String, ByVal Valeur As String)
         Dim Lignes As New List(Of String)
-        If File.Exists(Fichier) Then Lignes.AddRange(File.ReadAllLines(Fichier))
+        If IO.File.Exists(Fichier) Then Lignes.AddRange(IO.File.ReadAllLines(Fichier))
         Dim NouvLigne As String = Cle & " = " & Valeur
         Dim DansSection As Boolean = False
         Dim FinSection As Integer = -1
@@ -17,7 +15,7 @@ Public Class GerIni
             ElseIf DansSection And Not ligne.StartsWith("#") And ligne.Contains("=") Then
                 If UCase(ligne.Substring(0, ligne.IndexOf("=")).Trim) = UCase(Cle) Then
                     Lignes(i) = NouvLigne
-                    File.WriteAllLines(Fichier, Lignes)
+                    IO.File.WriteAllLines(Fichier, Lignes)
                     Exit Sub
                 End If
                 FinSection = i + 1
@@ -29,6 +27,6 @@ Public Class GerIni
         Else
             Lignes.Insert(FinSection, NouvLigne)
         End If
-        File.WriteAllLines(Fichier, Lignes)
+        IO.File.WriteAllLines(Fichier, Lignes)
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class DossierTailleTests
     <Fact>
     Public Sub Taille_dossier_somme_les_fichiers_des_sous_dossiers()

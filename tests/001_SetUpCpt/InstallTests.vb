@@ -1,6 +1,3 @@
-Imports System.IO
-Imports Microsoft.Win32
-
 ' Les travaux de l'installateur, dans l'ordre où l'utilisateur les rencontre. Chaque étape tourne
 ' dans son processus ; la clé et MonCode passent de l'une à l'autre comme sur une machine.
 Public Class InstallTests

@@ -1,5 +1,3 @@
-Imports System.IO
-
 ' Règles du module Secur, partagé par les jeux.
 Public Class SecurTests
     ReadOnly Secur As Type = GetType(SetUpCpt.Form1).Assembly.GetType("SetUpCpt.Secur")

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Le Survival en démonstration (clé du premier lancement de SetUpCpt), avec les fichiers livrés.
 ' Comme le programme, les tests passent par les instances par défaut de Form1 et Form2.
 Public Class PartieTests

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class GerIniTests
     ReadOnly Fichier As String = Path.GetTempFileName
 

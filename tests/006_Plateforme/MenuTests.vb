@@ -1,5 +1,3 @@
-Imports System.IO
-
 ' Le lanceur sur une suite que le test installe : son propre dossier, et des dossiers de programmes
 ' dont chaque « exe » est un script qui note son lancement.
 Public Class MenuTests
