@@ -9,11 +9,12 @@ Public Class InstallTests
     ReadOnly Lecteur As String = Path.Combine(Path.GetTempPath, "lecteur-abf") & "/"
     ReadOnly Tamponnee As New DateTime(2021, 7, 14)
 
-    ''' <summary>Rend à l'utilisateur le MonCode qu'il avait avant le test.</summary>
+    ''' <summary>Rend à l'utilisateur le MonCode qu'il avait avant le test, et efface la copie.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Using k As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\Compteur\MyKey")
             If MonCodeAvant Is Nothing Then k.DeleteValue("MonCode", False) Else k.SetValue("MonCode", MonCodeAvant)
         End Using
+        If Directory.Exists(Lecteur) Then Directory.Delete(Lecteur, True)
     End Sub
 
     Private Function Lance() As SetUpCpt.Form1
