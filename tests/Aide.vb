@@ -152,6 +152,18 @@ Public Module Aide
         Appel(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Un bouton de souris enfoncé sur le contrôle (l'événement MouseDown).</summary>
+    Public Sub Souris(c As Control, bouton As MouseButtons)
+        Appel(c, "OnMouseDown", New MouseEventArgs(bouton, 1, 5, 5, 0))
+    End Sub
+
+    ''' <summary>n battements de la minuterie de la forme, comme si le temps passait.</summary>
+    Public Sub Tic(f As Form, minuterie As String, Optional n As Integer = 1)
+        For i As Integer = 1 To n
+            Appel(f, minuterie & "_Tick", Nothing, EventArgs.Empty)
+        Next
+    End Sub
+
     Const Tout As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
 
     ''' <summary>Appelle une méthode (privée) d'un objet, ou d'un module donné par son Type.</summary>

@@ -32,17 +32,9 @@ Public Class PartieTests
         Return String.Join(",", Enumerable.Range(1, 4).Select(Function(i) Ctl(f, "LblScore" & i).Text))
     End Function
 
-    Private Sub Secondes(f As Form, n As Integer)
-        For i As Integer = 1 To n
-            Appel(f, "Timer1_Tick", Nothing, EventArgs.Empty)
-        Next
-    End Sub
-
     ''' <summary>Un temps mort complet : DureeTimeOut secondes en dixièmes de Timer2.</summary>
     Private Sub TempsMort(f As Form, secondes As Integer)
-        For i As Integer = 1 To secondes * 10
-            Appel(f, "Timer2_Tick", Nothing, EventArgs.Empty)
-        Next
+        Tic(f, "Timer2", secondes * 10)
     End Sub
 
     Private Function Actif(f As Form) As Integer
@@ -90,7 +82,7 @@ Public Class PartieTests
     Public Sub Le_clavier_visuel_s_ouvre_sur_un_nom_et_se_ferme()
         If Relance() Then Return
         Dim f As Form = Lance()
-        Appel(Ctl(f, "TxtNomJ2"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Souris(Ctl(f, "TxtNomJ2"), MouseButtons.Left)
         Assert.True(Ctl(f, "ImgNoClavier").Visible)
         Assert.True(Attend(Function() Process.GetProcessesByName("osk").Length = 1))
         Clic(Ctl(f, "ImgNoClavier"))
@@ -127,13 +119,13 @@ Public Class PartieTests
     Public Sub L_horloge_part_se_met_en_pause_et_decompte()
         If Relance() Then Return
         Dim t As Form = Joue(Lance())
-        Secondes(t, 2)
+        Tic(t, "Timer1", 2)
         Assert.Equal("20 : 00", Ctl(t, "LblHorloge").Text)
         Clic(Ctl(t, "BtnDebut"))
-        Secondes(t, 2)
+        Tic(t, "Timer1", 2)
         Assert.Equal("19 : 58", Ctl(t, "LblHorloge").Text)
         Clic(Ctl(t, "BtnDebut"))
-        Secondes(t, 2)
+        Tic(t, "Timer1", 2)
         Assert.Equal("19 : 58", Ctl(t, "LblHorloge").Text)
     End Sub
 
@@ -144,15 +136,15 @@ Public Class PartieTests
         Clic(Ctl(t, "BtnDebut"))
         Tape(t, "E+")                                ' point du joueur 2
         Assert.Equal("-1,3,-1,-1", Scores(t))
-        Secondes(t, 3)
+        Tic(t, "Timer1", 3)
         Assert.Equal("9,13,9,9", Scores(t))
         Clic(Ctl(t, "ImgPlusUn"))
         Tape(t, "-")                                 ' corrigé aussitôt
         Assert.Equal("1,-3,1,1", Scores(t))
-        Secondes(t, 3)
+        Tic(t, "Timer1", 3)
         Assert.Equal("9,13,9,9", Scores(t))
         Clic(Ctl(t, "ImgMoinsUn"))
-        Secondes(t, 3)
+        Tic(t, "Timer1", 3)
         Assert.Equal("10,10,10,10", Scores(t))
     End Sub
 
@@ -166,9 +158,9 @@ Public Class PartieTests
         Clic(Ctl(t, "PctValid"))
         Assert.Equal(2, Actif(t))
         Clic(Ctl(t, "BtnDebut"))
-        Secondes(t, 59)
+        Tic(t, "Timer1", 59)
         Tape(t, "EE+")                               ' point du joueur 4 au dernier tour
-        Secondes(t, 1)
+        Tic(t, "Timer1", 1)
         Assert.Equal("0 : 00", Ctl(t, "LblHorloge").Text)
         Tape(t, "E")
         Assert.Equal({"FIN DE LA MI-TEMPS"}, Messages)

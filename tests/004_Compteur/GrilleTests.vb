@@ -8,7 +8,7 @@ Public Class GrilleTests
     End Function
 
     Private Sub Joue(f As Form, ligne As Integer, colonne As Integer, Optional bouton As MouseButtons = MouseButtons.Left)
-        Appel(Ctl(f, "LblL" & ligne & "C" & colonne), "OnMouseDown", New MouseEventArgs(bouton, 1, 5, 5, 0))
+        Souris(Ctl(f, "LblL" & ligne & "C" & colonne), bouton)
     End Sub
 
     Private Function Case_(f As Form, ligne As Integer, colonne As Integer) As String
@@ -141,7 +141,7 @@ Public Class GrilleTests
         If Relance() Then Return
         Dim f As Compteur.Form1 = Lance()
         Dim avant As Integer = Arrets.Length
-        Dim seconde As Action = Sub() Appel(f, "Timer5_Tick", Nothing, EventArgs.Empty)
+        Dim seconde As Action = Sub() Tic(f, "Timer5")
         Dim barre As Action = Sub() Appel(f, "OnKeyPress", New KeyPressEventArgs("/"c))
         barre() : seconde() : seconde()             ' une pression trop ancienne est oubliée
         barre() : barre()

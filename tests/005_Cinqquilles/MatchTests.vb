@@ -22,10 +22,6 @@ Public Class MatchTests
         Next
     End Sub
 
-    Private Sub Seconde(f As Form, minuterie As String)
-        Appel(f, minuterie & "_Tick", Nothing, EventArgs.Empty)
-    End Sub
-
     <Fact>
     Public Sub Saisir_et_valider_une_serie_au_clavier_et_aux_deux_paves()
         If Relance() Then Return
@@ -46,9 +42,9 @@ Public Class MatchTests
         If Relance() Then Return
         Dim f As Cinqquilles.Form1 = Lance()
         Tape(f, "3")
-        Seconde(f, "Timer1") : Seconde(f, "Timer1")
+        Tic(f, "Timer1") : Tic(f, "Timer1")
         Assert.Equal("00", Texte(f, "LblScore1"))
-        Seconde(f, "Timer1")
+        Tic(f, "Timer1")
         Assert.Equal("3", Texte(f, "LblScore1"))
     End Sub
 
@@ -176,14 +172,14 @@ Public Class MatchTests
         If Relance() Then Return
         Dim f As Cinqquilles.Form1 = Lance()
         Dim avant As Integer = Arrets.Length
-        Tape(f, "0") : Seconde(f, "Timer5") : Seconde(f, "Timer5")   ' oublié
+        Tape(f, "0") : Tic(f, "Timer5") : Tic(f, "Timer5")   ' oublié
         Tape(f, "0/")
         Assert.Equal(avant, Arrets.Length)
         Tape(f, "/")
         Assert.True(Attend(Function() Arrets.Length = avant + 1))
         Assert.Equal("-s -t 3", Arrets.Last)
         Tape(f, "7E/")
-        Seconde(f, "Timer5")
+        Tic(f, "Timer5")
         Tape(f, "0")
         Assert.Equal("00", Texte(f, "LblScore1"))
     End Sub
@@ -229,10 +225,10 @@ Public Class MatchTests
         Dim f As Cinqquilles.Form1 = Lance()
         Clic(Ctl(f, "ImgChrono"))
         Assert.True(Ctl(f, "LblTimer").Visible)
-        Seconde(f, "Timer1") : Seconde(f, "Timer1")
+        Tic(f, "Timer1") : Tic(f, "Timer1")
         Assert.Equal("4 : 58", Texte(f, "LblTimer"))
         Clic(Ctl(f, "ImgRazChrono"))
-        Seconde(f, "Timer1")
+        Tic(f, "Timer1")
         Assert.Equal("4 : 59", Texte(f, "LblTimer"))
         Clic(Ctl(f, "ImgChrono"))
         Assert.False(Ctl(f, "LblTimer").Visible)

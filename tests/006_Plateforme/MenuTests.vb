@@ -63,7 +63,7 @@ Public Class MenuTests
     Public Sub Clic_sur_une_tuile_lance_son_programme()
         If SurSuite(2, NameOf(Clic_sur_une_tuile_lance_son_programme)) Then Return
         Dim f As Plateforme.Form1 = Lance()
-        Appel(Ctl(f, "2"), "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+        Souris(Ctl(f, "2"), MouseButtons.Left)
         For i As Integer = 1 To 50
             If File.Exists(Lances) Then Exit For
             Threading.Thread.Sleep(100)

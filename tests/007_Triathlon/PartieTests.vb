@@ -8,10 +8,6 @@ Public Class PartieTests
         Return f
     End Function
 
-    Private Sub ClicDroit(c As Control)
-        Appel(c, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-    End Sub
-
     <Fact>
     Public Sub Saisir_et_valider_une_serie()
         If Relance() Then Return
@@ -112,7 +108,7 @@ Public Class PartieTests
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
         Tape(f, "12E")
-        ClicDroit(Ctl(f, "LblSco11"))
+        Souris(Ctl(f, "LblSco11"), MouseButtons.Right)
         Assert.True(Ctl(f, "LblCorrige").Visible)
         Assert.Equal("?", Texte(f, "LblCorrige"))
         Tape(f, "25E")
@@ -139,7 +135,7 @@ Public Class PartieTests
     Public Sub Modifier_noms_et_distances_avant_de_jouer()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
-        ClicDroit(Ctl(f, "LblNom11"))
+        Souris(Ctl(f, "LblNom11"), MouseButtons.Right)
         Assert.True(Ctl(f, "TxtBoxNom").Visible)
         Assert.Equal("Joueur 11", Texte(f, "TxtBoxNom"))
         Assert.True(Ctl(f, "ImgClavier").Visible)
@@ -156,7 +152,7 @@ Public Class PartieTests
         Assert.Empty(Process.GetProcessesByName("osk"))
         Tape(f, "45E")                               ' la nouvelle distance compte
         Assert.Equal("40", Texte(f, "LblSco11"))
-        ClicDroit(Ctl(f, "LblNom12"))                ' la partie a commencé
+        Souris(Ctl(f, "LblNom12"), MouseButtons.Right)                ' la partie a commencé
         Assert.False(Ctl(f, "TxtBoxNom").Visible)
     End Sub
 
@@ -175,7 +171,7 @@ Public Class PartieTests
     Public Sub Nouvelle_partie_remet_les_scores_et_garde_les_noms()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
-        ClicDroit(Ctl(f, "LblNom21"))
+        Souris(Ctl(f, "LblNom21"), MouseButtons.Right)
         Ctl(f, "TxtBoxNom").Text = "Bruno"
         Clic(Ctl(f, "ImgClavier"))
         Tape(f, "60E12E")
@@ -203,8 +199,7 @@ Public Class PartieTests
         Dim f As Triathlon.Form1 = Lance()
         Dim avant As Integer = Arrets.Length
         Tape(f, "0")
-        Appel(f, "Timer5_Tick", Nothing, EventArgs.Empty)
-        Appel(f, "Timer5_Tick", Nothing, EventArgs.Empty)   ' le compte repart
+        Tic(f, "Timer5", 2)                          ' le compte repart
         Tape(f, "0/")
         Assert.Equal(avant, Arrets.Length)
         Tape(f, "/")

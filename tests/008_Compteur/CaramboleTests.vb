@@ -12,10 +12,6 @@ Public Class CaramboleTests
         Return f
     End Function
 
-    Private Sub Souris(c As Control, bouton As MouseButtons)
-        Appel(c, "OnMouseDown", New MouseEventArgs(bouton, 1, 5, 5, 0))
-    End Sub
-
     ''' <summary>Le joueur au jeu, celui dont la barre est visible.</summary>
     Private Function AuJeu(f As Form) As Integer
         Return Enumerable.Range(1, 3).First(Function(j) Ctl(f, "LblScorecadre" & j).Visible)
@@ -227,7 +223,7 @@ Public Class CaramboleTests
         Clic(Ctl(f, "ImgChrono"))
         Assert.True(Ctl(f, "LblTimer").Visible)
         Assert.Equal("10 : 00", Texte(f, "LblTimer"))
-        Appel(f, "Timer1_Tick", Nothing, EventArgs.Empty)
+        Tic(f, "Timer1")
         Assert.Equal("9 : 59", Texte(f, "LblTimer"))
         Tape(f, "5E")                                    ' les touches attendent la fin
         Assert.Equal("0", Texte(f, "LblScore1"))
@@ -260,8 +256,7 @@ Public Class CaramboleTests
         Clic(Ctl(f, "ImgRotation"))
         Souris(Ctl(f, "LblSet1"), MouseButtons.Left)
         Tape(f, "8E0")
-        Appel(f, "Timer5_Tick", Nothing, EventArgs.Empty)
-        Appel(f, "Timer5_Tick", Nothing, EventArgs.Empty)   ' le compte repart
+        Tic(f, "Timer5", 2)                          ' le compte repart
         Tape(f, "00")
         Assert.Equal("8", Texte(f, "LblScore1"))
         Tape(f, "0")
