@@ -657,7 +657,7 @@ Public Class Form1
         TabData = Split(chaine, sep)
     End Sub
     Private Sub Keyb()
-        For Each proc As Process In System.Diagnostics.Process.GetProcesses
+        For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("osk")
             ' Starts the keyboard only if no process named osk is running, so repeated clicks
             ' never open a second one.
             If String.Compare(proc.ProcessName, "osk", True) = 0 Then
@@ -667,7 +667,7 @@ Public Class Form1
         Process.Start(osk)
     End Sub
     Private Sub KeyClosing()
-        For Each proc As Process In System.Diagnostics.Process.GetProcesses
+        For Each proc As Process In System.Diagnostics.Process.GetProcessesByName("osk")
             If String.Compare(proc.ProcessName, "osk", True) = 0 Then
                 ' Only the first process named osk is ended.
                 proc.Kill()

@@ -782,7 +782,7 @@ Public Class Form1
     'TAB DES PROCESSUS   SUB
     Private Sub KeyClosing()
         Dim ProcessList As Process(), P As Process
-        ProcessList = Process.GetProcesses()  'What is running
+        ProcessList = Process.GetProcessesByName("osk")  'What is running
         For Each P In ProcessList
             ' Every process named osk is closed, whichever program started it; the name test
             ' ignores case.

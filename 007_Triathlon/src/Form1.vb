@@ -1269,7 +1269,7 @@ Public Class Form1
 
     Dim allProcess() As Process
 
-    allProcess = Process.GetProcesses()
+    allProcess = Process.GetProcessesByName("osk")
 
     For i As Integer = 0 To allProcess.Length - 1
 

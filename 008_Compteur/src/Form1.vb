@@ -1286,7 +1286,7 @@ Public Class Form1
 
     Private Sub KeyClosing()
         Dim proc As Process
-        Dim Pig() As Process = Process.GetProcesses
+        Dim Pig() As Process = Process.GetProcessesByName("osk")
         For Each proc In Pig
             ' Closes every process named osk, compared without regard to case.
             If String.Compare(proc.ProcessName, "osk", True) = 0 Then

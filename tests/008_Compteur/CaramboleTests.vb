@@ -282,6 +282,27 @@ Public Class CaramboleTests
     End Sub
 
     <Fact>
+    Public Sub Nouveau_tient_quand_d_autres_processus_finissent()
+        If Relance() Then Return
+        Dim f As Compteur.Form1 = Lance(2)
+        Dim fin As Boolean
+        Dim autres As New Threading.Thread(Sub()
+                                               While Not fin
+                                                   Process.Start("true").WaitForExit()
+                                               End While
+                                           End Sub)
+        autres.Start()
+        Try
+            For i As Integer = 1 To 100
+                Clic(Ctl(f, "ImgInit"))                  ' ferme le clavier visuel
+            Next
+        Finally
+            fin = True
+            autres.Join()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Quitter_ferme_le_compteur()
         If Relance() Then Return
         Dim f As Compteur.Form1 = Lance(2)
