@@ -1004,6 +1004,7 @@ Public Class Form1
 
     Private Sub ImgParam_Click(sender As Object, e As EventArgs) Handles ImgParam.Click
         PnlParam.Visible = Not PnlParam.Visible
+        If Not PnlParam.Visible Then Me.Focus()
     End Sub
 
     Private Sub ToucheSlash()

@@ -137,6 +137,7 @@ Public Class Form2
         Timer2.Stop()
         'activecontrol sur label 1 donc enleve le focus de ce qui stoppait la prise en compte des keypress
         ActiveControl = Label1
+        Me.Focus()
     End Sub
     Private Sub Read_pool()
         Try
@@ -356,6 +357,7 @@ Public Class Form2
             Case 44 '
         End Select
         ActiveControl = Label1 'sinon il reste dans le dernier objet sur lequel on a clique avant la saisie sur le clvier..
+        Me.Focus()
     End Sub
     ''' <summary>
     ''' The result goes to the field TabData, which every call replaces, so callers must read what
@@ -1034,6 +1036,7 @@ Public Class Form2
         ' scores.
         If Not FlagJeu Then FlagJeu = True Else FlagJeu = False
         ActiveControl = Label1
+        Me.Focus()
     End Sub
     Private Sub ImgQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImgQuit.Click
         'plutot boulot un messagebox eventuellement pour demander validation .......

@@ -635,6 +635,7 @@ Public Class Form1
             KeyClosing() 'fermeture pad
             MemoClav = False
             Controls("TxtBoxNom").Visible = False
+            Me.Focus()
         End If
 
     End Sub
@@ -824,6 +825,7 @@ Public Class Form1
             Controls("CptJoker" & LigS).Text = "0"
         Next Lig
         PartieCommencee = False
+        Me.Focus()
     End Sub
 
     Private Sub LblExit_Click(sender As Object, e As System.EventArgs) Handles LblExit.Click

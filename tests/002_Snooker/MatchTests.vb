@@ -39,6 +39,16 @@ Public Class MatchTests
     End Sub
 
     <Fact>
+    Public Sub Fermer_les_reglages_rend_les_touches_au_tableau()
+        If Relance() Then Return
+        Dim f As Snooker.Form1 = Lance()
+        Clic(Ctl(f, "ImgParam"))
+        Assert.True(Ctl(f, "CboNbSet").Focus())
+        Clic(Ctl(f, "ImgParam"))
+        Assert.False(Ctl(f, "PnlParam").ContainsFocus)
+    End Sub
+
+    <Fact>
     Public Sub Une_faute_donne_les_points_a_l_adversaire_et_passe_la_main()
         If Relance() Then Return
         Dim f As Snooker.Form1 = Lance()

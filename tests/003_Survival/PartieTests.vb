@@ -130,6 +130,17 @@ Public Class PartieTests
     End Sub
 
     <Fact>
+    Public Sub Les_touches_vont_au_tableau()
+        If Relance() Then Return
+        Dim t As Form = Joue(Lance())
+        Assert.True(t.ContainsFocus)
+        Assert.True(Ctl(t, "BtnDebut").Focus())
+        Clic(Ctl(t, "BtnDebut"))
+        Assert.False(Ctl(t, "BtnDebut").Focused)
+        Assert.True(t.ContainsFocus)
+    End Sub
+
+    <Fact>
     Public Sub Un_point_et_une_correction_montrent_l_evolution_puis_les_totaux()
         If Relance() Then Return
         Dim t As Form = Joue(Lance())

@@ -106,6 +106,20 @@ Public Class GrilleTests
     End Sub
 
     <Fact>
+    Public Sub Le_nom_cache_rend_les_touches_a_la_grille()
+        If Relance() Then Return
+        Dim f As Compteur.Form1 = Lance()
+        Clic(Ctl(f, "LblNomJ1"))
+        Assert.True(Ctl(f, "TxtBoxNom").Focused)
+        Clic(Ctl(f, "ImaClavier"))
+        Clic(Ctl(f, "ImaClavier"))
+        Assert.False(Ctl(f, "TxtBoxNom").Focused)
+        Clic(Ctl(f, "LblNomJ2"))
+        Clic(Ctl(f, "LblRaz"))
+        Assert.False(Ctl(f, "TxtBoxNom").Focused)
+    End Sub
+
+    <Fact>
     Public Sub RAZ_vide_la_grille_libere_les_cibles_et_remet_les_jokers()
         If Relance() Then Return
         Dim f As Compteur.Form1 = Lance()
