@@ -405,6 +405,7 @@ Public Class Form2
         'controle : appli demo
         If CompteurSecu > NbValidation And Not AppliEnr Then
             MessageBox.Show("Fin de l'essai", "DEMONSTRATION SURVIVAL")
+            If FlagTmpo Then RetourScore()
             Init()
         End If 'fin du controle version demo
     End Sub

@@ -148,10 +148,10 @@ Public Class Form1
     KeyClosing()
     ' MemoJoueurs keeps its declared size (1,1,1) until the first ReDim, so a first bound of 1
     ' means this is the first Init. ReDim without Preserve empties the names. The value 2 restores
-    ' the names saved at the first validation.
+    ' the names saved at the first validation, once there has been one.
     If UBound(MemoJoueurs, 1) = 1 Or EffaceNoms = 1 Then 'si = 1 noms à effacer si = 0 on conserve les noms
       ReDim MemoJoueurs(2, 3, 2)
-    ElseIf EffaceNoms = 2 Then
+    ElseIf EffaceNoms = 2 And MemoJoueurs(1, 1, 1) IsNot Nothing Then
       GestionNoms("remet")
     End If
     ModifNom = False
@@ -163,6 +163,7 @@ Public Class Form1
     ModJeuActif(1) = 1
     ModJeuActif(2) = 1
     LblEncour.Text = "00"
+    Timer1.Stop()
     Corrige = ""
     SerieComposee = ""
     LblCorrige.Text = ""
@@ -904,7 +905,7 @@ Public Class Form1
       Else 'if joueurcartenotactif
 
         If ModJeuActif(Joueur) = RangJ Then
-          If Chab > Maxi Then
+          If Chab > CUShort(Controls("LblDist" & Corrige).Text) Then
             LblCorrige.Text = Controls("LblSco" & Corrige).Text
           Else
           End If
@@ -922,6 +923,7 @@ Public Class Form1
 
       End If
       Controls("LblSco" & Corrige).Text = LblCorrige.Text
+      Me.Points(Joueur, RangJ) = CUShort(LblCorrige.Text)
       MajMoy()
     End If
 

@@ -234,5 +234,6 @@ Public Class PartieTests
         Tape(t, "E")
         Assert.Equal({"Fin de l'essai"}, Messages)
         Assert.Equal(1, Actif(t))
+        Assert.Equal("13,9,9,9", Scores(t))          ' les totaux, pas l'évolution affichée
     End Sub
 End Class

@@ -120,6 +120,18 @@ Public Class PartieTests
     End Sub
 
     <Fact>
+    Public Sub Corriger_l_equipe_qui_n_est_pas_a_la_table()
+        If Relance() Then Return
+        Dim f As Triathlon.Form1 = Lance()
+        Tape(f, "50E5E6E")                           ' l'équipe 1 joue en mode 2 (distance 30)
+        Souris(Ctl(f, "LblSco21"), MouseButtons.Right)
+        Tape(f, "40E")                               ' sous la distance 50 de la colonne
+        Assert.Equal("40", Texte(f, "LblSco21"))
+        Tape(f, "3E")
+        Assert.Equal("40,00", Texte(f, "LblMoyenne21"))
+    End Sub
+
+    <Fact>
     Public Sub Le_mode_d_une_colonne_donne_ses_couleurs_et_ses_decimales()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
@@ -183,6 +195,19 @@ Public Class PartieTests
         Assert.True(Ctl(f, "ImgSwap").Visible)
         Tape(f, "4E")
         Assert.Equal("4", Texte(f, "LblSco11"))
+    End Sub
+
+    <Fact>
+    Public Sub Nouvelle_partie_avant_la_premiere_reprise()
+        If Relance() Then Return
+        Dim f As Triathlon.Form1 = Lance()
+        Tape(f, "7")                                 ' l'attente de la validation seule commence
+        Clic(Ctl(f, "ImgInit"))
+        Assert.False(CType(Champ(f, "_Timer1"), Timer).Enabled)
+        Assert.Equal("Joueur 11", Texte(f, "LblNom11"))
+        Assert.Equal("50", Texte(f, "LblDist11"))
+        Tape(f, "3E")
+        Assert.Equal("3", Texte(f, "LblSco11"))
     End Sub
 
     <Fact>
