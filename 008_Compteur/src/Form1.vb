@@ -177,6 +177,7 @@ Public Class Form1
             Me.Controls("LblTitre" & Sttrig).Visible = False
         Next
 
+        Imagesel = 0
         CboFlag.Items.Clear()
         Dim Dd As New IO.DirectoryInfo(PathFlag)
         Dim Ary As IO.FileInfo() = Dd.GetFiles()
@@ -188,7 +189,6 @@ Public Class Form1
 
 
 
-        Imagesel = 0
         IndexIma1 = 0
         IndexIma2 = 0
         KelNomClic = "0"

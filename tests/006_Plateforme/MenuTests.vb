@@ -52,8 +52,8 @@ Public Class MenuTests
         Dim f As Plateforme.Form1 = Lance()
         Assert.Equal({"Snooker.exe*" & Suite & "/002_Snooker\", "Triathlon.exe*" & Suite & "/007_Triathlon\"},
                      CType(Ctl(f, "LstFile"), ListBox).Items.Cast(Of String))
-        Assert.Equal(New Rectangle(40, 120, 200, 150), Ctl(f, "1").Bounds)
-        Assert.Equal(New Rectangle(280, 120, 200, 150), Ctl(f, "2").Bounds)
+        Assert.Equal(New Rectangle(240, 120, 160, 100), Ctl(f, "1").Bounds)
+        Assert.Equal(New Rectangle(420, 120, 160, 100), Ctl(f, "2").Bounds)
         Assert.NotNull(Ctl(f, "2").BackgroundImage)      ' Sansimage.jpg
         Assert.Empty(f.Controls.Find("3", False))
         Assert.Empty(Messages)
@@ -78,8 +78,9 @@ Public Class MenuTests
         Dim f As Plateforme.Form1 = Lance()
         Assert.Equal(New Point(20, 200), Ctl(f, "8").Location)
         Assert.Equal(New Point(20, 300), Ctl(f, "9").Location)
+        Assert.DoesNotContain(Enumerable.Range(1, 7), Function(i) {"8", "9"}.Any(Function(n) Ctl(f, n).Bounds.IntersectsWith(Ctl(f, i.ToString).Bounds)))
         Dim lignes As String() = File.ReadAllLines(ini)
-        Dim apres7 As Integer = Array.IndexOf(lignes, "Locationi7 = 520,320;7") + 1
+        Dim apres7 As Integer = Array.IndexOf(lignes, "Locationi7 = 600,240;7") + 1
         Assert.Equal({"Locationi8 = 20,200;8", "Locationi9 = 20,300;9"}, lignes.Skip(apres7).Take(2))
         ' Au lancement suivant, les places sont lues dans l'ini et rien n'est réécrit.
         Dim g As Plateforme.Form1 = Lance()

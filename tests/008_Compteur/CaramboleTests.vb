@@ -250,10 +250,14 @@ Public Class CaramboleTests
     End Sub
 
     <Fact>
-    Public Sub Trois_zeros_remettent_les_scores_en_gardant_noms_et_sets()
+    Public Sub Trois_zeros_remettent_les_scores_en_gardant_noms_sets_et_drapeaux()
         If Relance() Then Return
         Dim f As Compteur.Form1 = Lance(2)
         Clic(Ctl(f, "ImgRotation"))
+        Dim drapeaux As ComboBox = CType(Ctl(f, "CboFlag"), ComboBox)
+        Clic(Ctl(f, "ImgPlusDeux"))
+        drapeaux.SelectedIndex = drapeaux.Items.IndexOf("Suisse.png")
+        Dim suisse As Image = Ctl(f, "ImgPlusDeux").BackgroundImage
         Souris(Ctl(f, "LblSet1"), MouseButtons.Left)
         Tape(f, "8E0")
         Tic(f, "Timer5", 2)                          ' le compte repart
@@ -264,6 +268,7 @@ Public Class CaramboleTests
         Assert.Equal("0", Texte(f, "LblNbReprises"))
         Assert.Equal("Joueur 3", Texte(f, "InfoTitre1"))
         Assert.Equal("1", Texte(f, "LblSet1"))
+        Assert.Same(suisse, Ctl(f, "ImgPlusDeux").BackgroundImage)
         Tape(f, "10E")                                   ' dans une série, 0 est un chiffre
         Assert.Equal("10", Texte(f, "LblScore1"))
     End Sub
