@@ -1199,6 +1199,9 @@ Public Class Form1
   Private Sub CboBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboBox3.Click
     ActiveControl = LblEncour
   End Sub
+  Private Sub Form1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+    If Not ModifNom Then ActiveControl = LblEncour
+  End Sub
 
   Private Sub CboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboBox1.SelectedIndexChanged
     i = CboBox1.SelectedIndex

@@ -144,6 +144,15 @@ Public Class PartieTests
     End Sub
 
     <Fact>
+    Public Sub Un_clic_sur_le_tableau_rend_les_touches_a_la_serie()
+        If Relance() Then Return
+        Dim f As Triathlon.Form1 = Lance()
+        Assert.True(Ctl(f, "CboBox2").Focus())
+        Clic(f)
+        Assert.Same(Ctl(f, "LblEncour"), f.ActiveControl)
+    End Sub
+
+    <Fact>
     Public Sub Modifier_noms_et_distances_avant_de_jouer()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
