@@ -1039,6 +1039,10 @@ Public Class Form2
         ActiveControl = Label1
         Me.Focus()
     End Sub
+    Private Sub Form2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+        ActiveControl = Label1
+        Me.Focus()
+    End Sub
     Private Sub ImgQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImgQuit.Click
         'plutot boulot un messagebox eventuellement pour demander validation .......
         If Not StatutdePartie = 1 And Not JoueurEnCours = 4 Then

@@ -783,7 +783,7 @@ Public Class Form1
     'TAB DES PROCESSUS   SUB
     Private Sub KeyClosing()
         Dim ProcessList As Process(), P As Process
-        ProcessList = Process.GetProcessesByName("osk")  'What is running
+        ProcessList = Process.GetProcessesByName("osk")  'the osk processes running
         For Each P In ProcessList
             ' Every process named osk is closed, whichever program started it; the name test
             ' ignores case.

@@ -1200,7 +1200,7 @@ Public Class Form1
     ActiveControl = LblEncour
   End Sub
   Private Sub Form1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
-    If Not ModifNom Then ActiveControl = LblEncour
+    If Not ModifNom Then ActiveControl = LblEncour Else TxtBoxNom.Focus()
   End Sub
 
   Private Sub CboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboBox1.SelectedIndexChanged

@@ -138,6 +138,9 @@ Public Class PartieTests
         Clic(Ctl(t, "BtnDebut"))
         Assert.False(Ctl(t, "BtnDebut").Focused)
         Assert.True(t.ContainsFocus)
+        Assert.True(Ctl(t, "BtnDebut").Focus())     ' Mono, après un clic sur le fond
+        Clic(t)
+        Assert.False(Ctl(t, "BtnDebut").Focused)
     End Sub
 
     <Fact>

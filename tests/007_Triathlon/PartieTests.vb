@@ -144,12 +144,16 @@ Public Class PartieTests
     End Sub
 
     <Fact>
-    Public Sub Un_clic_sur_le_tableau_rend_les_touches_a_la_serie()
+    Public Sub Un_clic_sur_le_tableau_rend_les_touches_a_la_serie_ou_au_nom()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
         Assert.True(Ctl(f, "CboBox2").Focus())
         Clic(f)
         Assert.Same(Ctl(f, "LblEncour"), f.ActiveControl)
+        Souris(Ctl(f, "LblNom11"), MouseButtons.Right)  ' pendant la saisie d'un nom
+        Assert.True(Ctl(f, "CboBox2").Focus())
+        Clic(f)
+        Assert.True(Ctl(f, "TxtBoxNom").Focused)
     End Sub
 
     <Fact>
