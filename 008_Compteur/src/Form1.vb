@@ -293,6 +293,7 @@ Public Class Form1
         While Nofi.Peek <> -1
             CboNoms.Items.Add(Nofi.ReadLine())
         End While
+        Nofi.Close()
         ' ListeJoueurs.txt must hold at least one line. The list is sorted, so index 0 is the
         ' alphabetically first name.
         CboNoms.SelectedIndex = 0
@@ -336,9 +337,8 @@ Public Class Form1
                                 Stmenu = Mid(line, 2, line.IndexOf("]") - 1)
                             Else
                                 ' For "Size=53,16", IndexOf("=") is 4, giving the key "Size" and
-                                ' the value "53,16". A space before "=" ends up in the key, which
-                                ' then matches no Case.
-                                Sttrvar = Mid(line, 1, line.IndexOf("=") - 1)
+                                ' the value "53,16". A space before "=" is trimmed off the key.
+                                Sttrvar = Mid(line, 1, line.IndexOf("=")).Trim
                                 Sttrval = Mid(line, line.IndexOf("=") + 2, Len(line))
                             End If
                             If Sttrvar <> "" Then
@@ -660,8 +660,8 @@ Public Class Form1
     Private Sub Touche0()
 
         If SerieComposee = "" Then
-            ' A reset needs Trigger5 to be 2 before this press. Timer5 also advances Trigger5 each
-            ' second and clears it at 2, so the presses must come quickly.
+            ' A reset needs Trigger5 to be 2 before this press. Timer5 clears it a second after
+            ' the first press, so the presses must come quickly.
             If Trigger5 = 2 Then
                 Trigger5 = 0
                 Timer5.Enabled = False
@@ -737,11 +737,14 @@ Public Class Form1
                 If ScoreCalc < 0 Then ScoreCalc = 0
             Else
                 ScoreCalc = MemoScore(JoueurEnCours)
+                SerieCalc = 0
             End If
         ElseIf SeriEnCours Then
             If MemoScore(JoueurEnCours) + MaxSerieEnCours < 1000 Then
                 ScoreCalc = MemoScore(JoueurEnCours) + MaxSerieEnCours
                 SerieCalc = MaxSerieEnCours
+            Else
+                ScoreCalc = MemoScore(JoueurEnCours)
             End If
         End If
 
@@ -1152,7 +1155,8 @@ Public Class Form1
             W3 = 0   ' Variable de comptage du total
             Wsco = 0 ' Variable de stockage de la nouvelle série
 
-            ' Non-numeric text throws on this conversion.
+            ' An emptied box counts as 0; other non-numeric text throws on this conversion.
+            If ScoreModif.Text = "" Then ScoreModif.Text = "0"
             Wsco = Me.Controls("ScoreModif").Text
 
             ' Sums the runs of innings 1 to NombreReprises - 1 and keeps the largest one in W1 and
@@ -1342,13 +1346,8 @@ Public Class Form1
     End Function
 
     Private Sub Timer5_Tick(sender As Object, e As System.EventArgs) Handles Timer5.Tick
-        If Trigger5 = 2 Then
-            Trigger5 = 0
-            Timer5.Enabled = False
-        Else
-            Trigger5 += 1
-            Timer5.Enabled = True
-        End If
+        Trigger5 = 0
+        Timer5.Enabled = False
     End Sub
 
     Private Sub ToucheSlash()

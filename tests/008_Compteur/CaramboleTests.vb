@@ -121,6 +121,32 @@ Public Class CaramboleTests
         Assert.Equal("10", Texte(f, "LblSerie1"))
         Tape(f, "E1E")                                   ' le total modifié sert de départ
         Assert.Equal("16", Texte(f, "LblScore1"))
+        Souris(Ctl(f, "LblScore1"), MouseButtons.Right)   ' une case vidée vaut 0
+        Ctl(f, "ScoreModif").Text = ""
+        Clic(Ctl(f, "ImgClavier"))
+        Assert.Equal("0", Texte(f, "LblScore1"))
+    End Sub
+
+    <Fact>
+    Public Sub Une_serie_au_plus_qui_atteint_1000_laisse_le_score()
+        If Relance() Then Return
+        Dim f As Compteur.Form1 = Lance(2)
+        Souris(Ctl(f, "LblScore1"), MouseButtons.Right)
+        Ctl(f, "ScoreModif").Text = "998"
+        Clic(Ctl(f, "ImgClavier"))
+        Tape(f, "++E")
+        Assert.Equal("998", Texte(f, "LblScore1"))
+    End Sub
+
+    <Fact>
+    Public Sub Une_ligne_sans_espace_avant_le_signe_egal_s_applique()
+        If Relance() Then Return
+        Dim f As Compteur.Form1 = Lance(2)
+        Dim ini As String = Path.Combine(Path.GetTempPath, "Compteur008.ini")
+        File.WriteAllLines(ini, {"[InfoTitre1]", "TEXT=Paul"})
+        Compteur.Form1.TxtFile = ini
+        Appel(f, "Read_pool")
+        Assert.Equal("Paul", Texte(f, "InfoTitre1"))
     End Sub
 
     <Fact>
@@ -260,7 +286,7 @@ Public Class CaramboleTests
         Dim suisse As Image = Ctl(f, "ImgPlusDeux").BackgroundImage
         Souris(Ctl(f, "LblSet1"), MouseButtons.Left)
         Tape(f, "8E0")
-        Tic(f, "Timer5", 2)                          ' le compte repart
+        Tic(f, "Timer5")                             ' une seconde : le compte repart
         Tape(f, "00")
         Assert.Equal("8", Texte(f, "LblScore1"))
         Tape(f, "0")
