@@ -224,12 +224,12 @@ Public Class Form1
                   'si c'est du texte le label
                 Else
 
-                  ' This needs exactly one space on each side of "=". For "Size = 10,20",
-                  ' IndexOf("=") is 5, so Mid(S, 1, 4) gives "Size" and the value starts at
-                  ' position 7, which gives "10,20". A line with no "=" makes Mid throw, and the
-                  ' Catch then ends the reading of the whole file.
+                  ' This needs exactly one space before "=". For "Size = 10,20", IndexOf("=")
+                  ' is 5, so Mid(S, 1, 4) gives "Size" and the value starts at position 7,
+                  ' which gives " 10,20", trimmed to "10,20". A line with no "=" makes Mid
+                  ' throw, and the Catch then ends the reading of the whole file.
                   SName = Mid(S, 1, S.IndexOf("=") - 1)
-                  SValue = Mid(S, S.IndexOf("=") + 2, Len(S))
+                  SValue = Mid(S, S.IndexOf("=") + 2, Len(S)).Trim
 
                 End If
 
@@ -848,7 +848,8 @@ Public Class Form1
 
     MajMoy()
     SerieComposee = ""
-    LblEncour.Text = ""
+    ' A series typed before a correction stays shown, for Enter to validate it.
+    If Corrige = "" Then LblEncour.Text = ""
     If JoueurEnCours = 1 Then
       ImgBlanc.Visible = True
       ImgJaune.Visible = False
@@ -867,7 +868,7 @@ Public Class Form1
       Dim Chab As Integer
       Dim Sco2Bak As Integer
 
-      If Controls("LblCorrige").Text = "" Then
+      If Controls("LblCorrige").Text = "" Or Controls("LblCorrige").Text = "?" Then
         Controls("LblCorrige").Text = "0"
       End If
       Chab = CUShort(Controls("LblCorrige").Text)
@@ -1054,7 +1055,7 @@ Public Class Form1
         LblCorrige.Text = "0"
       End If
       If CInt(LblCorrige.Text) > 0 Then
-        moy = CInt(LblCorrige.Text) / Reprises(CInt(SJoueur), CInt(SMod))
+        If Reprises(CInt(SJoueur), CInt(SMod)) > 0 Then moy = CInt(LblCorrige.Text) / Reprises(CInt(SJoueur), CInt(SMod))
       Else
         If Points(JoueurEnCours, ModJeuActif(JoueurEnCours)) > 0 Then
           moy = Points(JoueurEnCours, ModJeuActif(JoueurEnCours)) / Reprises(JoueurEnCours, ModJeuActif(JoueurEnCours))
@@ -1118,6 +1119,9 @@ Public Class Form1
       Exit Sub
     End If
     Corrige = pano
+    ' The correction starts from an empty entry; a series typed before it stays in LblEncour.
+    SerieComposee = ""
+    Timer1.Stop()
 
     With LblCorrige
       .Height = Controls("LblSco" & pano).Height
@@ -1312,8 +1316,8 @@ Public Class Form1
 
   Private Sub ToucheSlash()
 
-    ' Trigger5 goes up on 0 and slash presses and also on every 1-second Timer5 tick, and it wraps
-    ' to 0 after 2. A slash that arrives while it equals 2 runs shutdown with "-s -t 3", which
+    ' Trigger5 goes up on 0 and slash presses, and the Timer5 tick a second after the first press
+    ' clears it. A slash that arrives while it equals 2 runs shutdown with "-s -t 3", which
     ' powers Windows off after three seconds.
     If Trigger5 = 2 Then
       Trigger5 = 0
@@ -1344,13 +1348,8 @@ Public Class Form1
 
   Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs) Handles Timer5.Tick
 
-    If Trigger5 = 2 Then
-      Trigger5 = 0
-      Timer5.Enabled = False
-    Else
-      Trigger5 += 1
-      Timer5.Enabled = True
-    End If
+    Trigger5 = 0
+    Timer5.Enabled = False
   End Sub
 
   Private Sub ImaValid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImaValid.Click

@@ -107,16 +107,22 @@ Public Class PartieTests
     Public Sub Corriger_un_score_sans_compter_de_reprise()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
-        Tape(f, "12E")
+        Tape(f, "12E7")                              ' 7 : série de l'équipe 2 en attente
         Souris(Ctl(f, "LblSco11"), MouseButtons.Right)
         Assert.True(Ctl(f, "LblCorrige").Visible)
         Assert.Equal("?", Texte(f, "LblCorrige"))
+        Assert.False(CType(Champ(f, "_Timer1"), Timer).Enabled)
         Tape(f, "25E")
         Assert.Equal("25", Texte(f, "LblSco11"))
         Assert.Equal("1", Texte(f, "LblReprise11"))
         Assert.Equal("25,00", Texte(f, "LblMoyenne11"))
         Assert.False(Ctl(f, "LblCorrige").Visible)
         Assert.True(Ctl(f, "ImgJaune").Visible)
+        Tape(f, "E")
+        Assert.Equal("7", Texte(f, "LblSco21"))
+        Souris(Ctl(f, "LblSco21"), MouseButtons.Right)
+        Tape(f, "E")                                 ' rien de tapé : 0
+        Assert.Equal("0", Texte(f, "LblSco21"))
     End Sub
 
     <Fact>
@@ -129,6 +135,17 @@ Public Class PartieTests
         Assert.Equal("40", Texte(f, "LblSco21"))
         Tape(f, "3E")
         Assert.Equal("40,00", Texte(f, "LblMoyenne21"))
+    End Sub
+
+    <Fact>
+    Public Sub Une_ligne_avec_un_espace_de_chaque_cote_du_signe_egal_s_applique()
+        If Relance() Then Return
+        Dim f As Triathlon.Form1 = Lance()
+        Dim ini As String = Path.Combine(Path.GetTempPath, "Triathlon007.ini")
+        File.WriteAllLines(ini, {"[LblNom11]", "Text = Alice"})
+        Triathlon.Form1.IniFile = ini
+        Appel(f, "Read_pool")
+        Assert.Equal("Alice", Texte(f, "LblNom11"))
     End Sub
 
     <Fact>
@@ -237,7 +254,7 @@ Public Class PartieTests
         Dim f As Triathlon.Form1 = Lance()
         Dim avant As Integer = Arrets.Length
         Tape(f, "0")
-        Tic(f, "Timer5", 2)                          ' le compte repart
+        Tic(f, "Timer5")                             ' une seconde : le compte repart
         Tape(f, "0/")
         Assert.Equal(avant, Arrets.Length)
         Tape(f, "/")
