@@ -59,9 +59,10 @@ Public Module Aide
                 .UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = IO.Path.GetDirectoryName(lance)}
             psi.EnvironmentVariables("MONO_PATH") = IO.Path.GetDirectoryName(exe)
             Using p As Process = Process.Start(psi)
-                Dim sortie As String = p.StandardOutput.ReadToEnd
+                Dim lecture As Task(Of String) = p.StandardOutput.ReadToEndAsync
                 If Not p.WaitForExit(120000) Then p.Kill()
-                Assert.True(p.ExitCode = 0 And sortie.EndsWith("#OK" & Environment.NewLine), etape & " : " & sortie)
+                Dim sortie As String = lecture.Result
+                Assert.True(p.ExitCode = 0 And sortie.EndsWith("#OK" & Environment.NewLine), etape & " : " & Left(sortie, 2000))
             End Using
         Next
         Return True

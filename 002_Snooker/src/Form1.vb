@@ -811,6 +811,7 @@ Public Class Form1
             objReader.Close()
         Catch ex As Exception
             MessageBox.Show(PathLst & " Introuvable !")
+            Exit Sub
         End Try
         ' Setting Sorted after loading orders the players by the whole line, so the name comes
         ' first.
@@ -852,9 +853,9 @@ Public Class Form1
         If NoJou = 1 Then
             If File.Exists(PathJoueur & "\" & TabloPhoto(IndexPict)) Then
                 PictJou1.BackgroundImage = System.Drawing.Image.FromFile(PathJoueur & "\" & TabloPhoto(IndexPict))
-            Else
-                ' A missing photo reloads the list and selects "Personne" again, so the photo file
-                ' for "Personne" must exist.
+            ElseIf UCase(TabloNom(IndexPict)) <> "PERSONNE" Then
+                ' A missing photo reloads the list and selects "Personne" again; a missing photo
+                ' for "Personne" itself leaves the picture as it is.
                 ChargeCboJoueurs(PathJoueur, "Personne")
             End If
             PictJou1.BackgroundImageLayout = ImageLayout.Stretch
@@ -865,7 +866,7 @@ Public Class Form1
         Else
             If File.Exists(PathJoueur & "\" & TabloPhoto(IndexPict)) Then
                 PictJou2.BackgroundImage = System.Drawing.Image.FromFile(PathJoueur & "\" & TabloPhoto(IndexPict))
-            Else
+            ElseIf UCase(TabloNom(IndexPict)) <> "PERSONNE" Then
                 ChargeCboJoueurs(PathJoueur, "Personne")
             End If
             PictJou2.BackgroundImageLayout = ImageLayout.Stretch
@@ -889,6 +890,7 @@ Public Class Form1
         ' Example: a 728-pixel panel with 62-pixel balls leaves 728 - 434 = 294, so Posb = 294 / 7
         ' / 2 - 2 = 19.
         Posb = CInt((Dispo / (PnlClavier.ColumnCount - 2)) / 2) - 2
+        PnlBilles.Controls.Clear()
         For Cptimg = 1 To 7
             Dim mapic As Control = New PictureBox()
             With mapic

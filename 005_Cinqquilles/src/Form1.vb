@@ -521,6 +521,7 @@ Partial Public Class Form1
             objReader.Close()
         Catch ex As Exception
             MessageBox.Show(PathLst + " Introuvable !")
+            Exit Sub
         End Try
         LstNomTri.Sorted = True
         ' les nom joueurs
@@ -564,8 +565,8 @@ Partial Public Class Form1
             'Affectation de la Pict Jou1
             If System.IO.File.Exists(PathJoueur + "\" + TabloPhoto(IndexPict)) Then
                 PictJou1.BackgroundImage = System.Drawing.Image.FromFile(PathJoueur + "\" + TabloPhoto(IndexPict))
-            Else
-                ' Non trouvée ... on recharge les joueurs
+            ElseIf UCase(TabloNom(IndexPict)) <> "PERSONNE" Then
+                ' Non trouvée ... on recharge les joueurs (sauf si c'est déjà Personne)
                 ChargeCboJoueurs(PathJoueur, "Personne")
             End If
             PictJou1.BackgroundImageLayout = ImageLayout.Stretch
@@ -579,8 +580,8 @@ Partial Public Class Form1
             If System.IO.File.Exists(PathJoueur + "\" + TabloPhoto(IndexPict)) Then
                 PictJou2.BackgroundImage = System.Drawing.Image.FromFile(PathJoueur + "\" + TabloPhoto(IndexPict))
 
-            Else
-                ' Non trouvée ... on recharge les joueurs
+            ElseIf UCase(TabloNom(IndexPict)) <> "PERSONNE" Then
+                ' Non trouvée ... on recharge les joueurs (sauf si c'est déjà Personne)
                 ChargeCboJoueurs(PathJoueur, "Personne")
             End If
             PictJou2.BackgroundImageLayout = ImageLayout.Stretch
@@ -806,14 +807,14 @@ Partial Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Timer1 serves two purposes. While LblTimer is shown it counts down the warm-up, and no
-    ''' automatic validation happens during that time.
+    ''' Timer1 serves two purposes. While LblTimer is shown and time is left it counts down the
+    ''' warm-up, and no automatic validation happens during that time.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         ' tests pour variables de contrôle
 
 
-        If LblTimer.Visible Then
+        If LblTimer.Visible And DecomptEchauff > 0 Then
             ' on affiche le temps
             DecomptEchauff -= 1
             LblTimer.Text = InitT1(DecomptEchauff)
@@ -922,6 +923,7 @@ Partial Public Class Form1
                 Case "18" ' clear
                     LblEncours.Text = "0"
                     SerieComposee = ""
+                    Timer1.Stop()
                 Case "19" ' etoile
                     ' Tirage au sort on inverse le servant
                     If jouEncour = 1 Then
@@ -1165,6 +1167,7 @@ Partial Public Class Form1
             Case 21
                 LblEncours.Text = "0"
                 SerieComposee = ""
+                Timer1.Stop()
             Case 22
                 ToucheSlash()
             Case 23
@@ -1184,10 +1187,9 @@ Partial Public Class Form1
     End Sub
     Private Sub Touche0()
         If SerieComposee = "" Then
-            ' Trigger5 is advanced both by presses and by Timer5 ticks. A press made while it is
-            ' already 2 runs the action, and a tick at 2 resets it to 0. So on an empty entry,
-            ' repeated 0 presses within about two seconds clear the score, while a single 0 does
-            ' nothing.
+            ' Trigger5 is advanced by presses and cleared by the Timer5 tick a second after the
+            ' first one. A press made while it is already 2 runs the action. So on an empty entry,
+            ' three 0 presses within a second clear the score, while a single 0 does nothing.
             Select Case Trigger5
                 Case 2 ' effacer le 0
                     Trigger5 = 0
@@ -1245,14 +1247,8 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer5_Tick(sender As Object, e As EventArgs) Handles Timer5.Tick
         ' permet de mettre a zero l'indicateur du timer
-        Select Case Trigger5
-            Case 2
-                Trigger5 = 0
-                Timer5.Enabled = False
-            Case Else
-                Trigger5 += 1
-                Timer5.Enabled = True
-        End Select
+        Trigger5 = 0
+        Timer5.Enabled = False
     End Sub
     Private Sub ImgClav_Click(sender As Object, e As EventArgs) Handles ImgClav.Click
         ' On affiche le clavier quelquonque

@@ -102,6 +102,19 @@ Public Class MatchTests
     End Sub
 
     <Fact>
+    Public Sub Sans_photo_pour_Personne_le_tableau_s_ouvre()
+        If Relance() Then Return
+        Dim photo As String = Path.Combine(Application.StartupPath, "Joueurs", "Personne.jpg")
+        File.Move(photo, photo & ".bak")
+        Try
+            Dim f As Snooker.Form1 = Lance()
+            Assert.Equal("PERSONNE", Ctl(f, "CboNomJ1").Text)
+        Finally
+            File.Move(photo & ".bak", photo)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Effacer_la_frame_repart_de_147_et_d_une_serie_nulle()
         If Relance() Then Return
         Dim f As Snooker.Form1 = Lance()

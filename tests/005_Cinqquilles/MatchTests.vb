@@ -64,13 +64,30 @@ Public Class MatchTests
     Public Sub Effacer_la_saisie_repart_d_une_serie_vide()
         If Relance() Then Return
         Dim f As Cinqquilles.Form1 = Lance()
+        Dim attente As Timer = CType(Champ(f, "_Timer1"), Timer)
         Tape(f, "12")
         Standard(f, "21")
         Assert.Equal("0", Texte(f, "LblEncours"))
+        Assert.False(attente.Enabled)                ' rien ne se valide seul
         Tape(f, "3E")
         Assert.Equal("3", Texte(f, "LblScore1"))
-        Special(f, "1", "18", "2", "20")
+        Special(f, "1", "18")
+        Assert.False(attente.Enabled)
+        Special(f, "2", "20")
         Assert.Equal("5", Texte(f, "LblScore1"))
+    End Sub
+
+    <Fact>
+    Public Sub Sans_photo_pour_Personne_le_tableau_s_ouvre()
+        If Relance() Then Return
+        Dim photo As String = Path.Combine(Application.StartupPath, "Joueurs", "Personne.jpg")
+        File.Move(photo, photo & ".bak")
+        Try
+            Dim f As Cinqquilles.Form1 = Lance()
+            Assert.Equal("Personne", Texte(f, "LblNom1"))
+        Finally
+            File.Move(photo & ".bak", photo)
+        End Try
     End Sub
 
     <Fact>
@@ -172,7 +189,7 @@ Public Class MatchTests
         If Relance() Then Return
         Dim f As Cinqquilles.Form1 = Lance()
         Dim avant As Integer = Arrets.Length
-        Tape(f, "0") : Tic(f, "Timer5") : Tic(f, "Timer5")   ' oublié
+        Tape(f, "0") : Tic(f, "Timer5")              ' oublié après une seconde
         Tape(f, "0/")
         Assert.Equal(avant, Arrets.Length)
         Tape(f, "/")
@@ -181,6 +198,8 @@ Public Class MatchTests
         Tape(f, "7E/")
         Tic(f, "Timer5")
         Tape(f, "0")
+        Assert.Equal("7", Texte(f, "LblScore1"))
+        Tape(f, "00")
         Assert.Equal("00", Texte(f, "LblScore1"))
     End Sub
 
