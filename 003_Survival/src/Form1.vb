@@ -185,7 +185,7 @@ Public Class Form1
                                 ' Mid is 1-based and IndexOf is 0-based. For "[ME]", IndexOf("]")
                                 ' = 3, so Mid(2, 2) gives "ME".
                                 Soustype = Mid(LigneLue, 2, LigneLue.IndexOf("]") - 1)
-                            Else
+                            ElseIf LigneLue.IndexOf("=") > 0 Then
                                 ' The key stops one character before "=", so the file needs
                                 ' exactly one space before it. For "Size = 1,2", IndexOf("=") = 5,
                                 ' so the key is Mid(1, 4) = "Size"; "Size=1,2" would give "Siz".

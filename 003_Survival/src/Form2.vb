@@ -511,6 +511,8 @@ Public Class Form2
         Next
         'methode de gestion de la temporisation fut ce 5 secondes avant la reapparition du score d'origine 
         FlagTmpo = True
+        ' While the last players finish the half at 0:00, Timer1 runs again to bring the totals back.
+        If StatutdePartie = 1 Then Timer1.Start()
         TmpEvo = 0 'avant raz on va aussi stopper le chrono TO dur 10min, a 'instant T
         ' Scoring ends the timeout countdown: with the flag false, Timer2 ticks do nothing even
         ' though Timer2 itself keeps running. The count starts again from zero at the next
@@ -562,11 +564,11 @@ Public Class Form2
             TmpEvo += 1
             If TmpEvo = DecTmpoEvo Then RetourScore()
         End If
-        ' At zero the clock stops; InitT1 below then sees 0:00 and sets StatutdePartie to 1. Init
-        ' starts Timer1 again.
+        ' At zero the clock stops, once a score change on display has given way to the totals;
+        ' InitT1 below then sees 0:00 and sets StatutdePartie to 1. Init starts Timer1 again.
         If TimeMatch > 0 Then
             TimeMatch -= 1
-        Else
+        ElseIf Not FlagTmpo Then
             Timer1.Stop()
         End If
         LblHorloge.Text = InitT1(TimeMatch)

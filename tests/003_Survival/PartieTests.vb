@@ -172,10 +172,16 @@ Public Class PartieTests
         Clic(Ctl(t, "PctValid"))
         Assert.Equal(2, Actif(t))
         Clic(Ctl(t, "BtnDebut"))
-        Tic(t, "Timer1", 59)
-        Tape(t, "EE+")                               ' point du joueur 4 au dernier tour
-        Tic(t, "Timer1", 1)
+        Dim horloge As Timer = CType(Champ(t, "_Timer1"), Timer)
+        Tic(t, "Timer1", 61)
         Assert.Equal("0 : 00", Ctl(t, "LblHorloge").Text)
+        Assert.False(horloge.Enabled)
+        Tape(t, "+")                                 ' point du joueur 2 pendant le dernier tour
+        Assert.True(horloge.Enabled)
+        Tic(t, "Timer1", 3)
+        Assert.Equal("9,13,9,9", Scores(t))
+        Assert.False(horloge.Enabled)
+        Tape(t, "EE+")                               ' point du joueur 4
         Tape(t, "E")
         Assert.Equal({"FIN DE LA MI-TEMPS"}, Messages)
         Clic(Ctl(t, "ImgQuit"))                      ' mi-temps finie : pas de question
@@ -183,7 +189,7 @@ Public Class PartieTests
         Assert.True(f.Visible)
         CType(Ctl(f, "CboLblMiTan"), ComboBox).SelectedIndex = 1
         Joue(f)
-        Assert.Equal("19,19,19,23", Scores(t))
+        Assert.Equal("18,22,18,22", Scores(t))
         Assert.Equal("2eme mi-temps", Ctl(t, "BtnDebut").Text)
     End Sub
 
