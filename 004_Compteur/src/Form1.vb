@@ -459,7 +459,7 @@ Public Class Form1
         Controls("LblSel2").Width = NbColonnes        'bord fixe pour selecteur joueur en cours
         Controls("LblSel2").Height = Controls("LblJ" & JouEncours.ToString).Height
         Controls("LblSel2").Top = Controls("LblJ" & JouEncours.ToString).Top
-        Controls("LblSel2").Left = TailletetL + 8 + (TailleCelx + 8) * 9
+        Controls("LblSel2").Left = Locx + TailletetL + TailleCelx * 9
     End Sub
 
     Private Sub InitAffCell()
@@ -595,23 +595,17 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' A tick that finds 2 stops the timer and clears the count, so "/" presses spread over more
-    ''' than about two seconds start over.
+    ''' The tick a second after the first press stops the timer and clears the count, so "/"
+    ''' presses spread over more than a second start over.
     ''' </summary>
     Private Sub Timer5_Tick(sender As System.Object, e As System.EventArgs) Handles Timer5.Tick 'CLose de vérif action bouton 1 seconde
-        If Trigger5 = 2 Then                                                                'triggers gérés dans chaque sub et reset en 0
-            Trigger5 = 0
-            Timer5.Enabled = False
-        Else
-            Trigger5 += 1
-            Timer5.Enabled = True
-        End If
+        Trigger5 = 0                                                                'triggers gérés dans chaque sub et reset en 0
+        Timer5.Enabled = False
     End Sub
 
     ''' <summary>
-    ''' Key presses and Timer5 ticks both advance Trigger5. A press that finds 2 starts a shutdown
-    ''' after 3 seconds, while a tick that finds 2 resets the count. Three quick presses reach it,
-    ''' and so do a press, a one-second tick and a second press.
+    ''' Key presses advance Trigger5. A press that finds 2 starts a shutdown after 3 seconds, while
+    ''' the Timer5 tick resets the count. Only three presses within a second reach it.
     ''' </summary>
     Private Sub ToucheSlash()
         If Trigger5 = 2 Then

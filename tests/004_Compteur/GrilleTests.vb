@@ -157,7 +157,7 @@ Public Class GrilleTests
         Dim avant As Integer = Arrets.Length
         Dim seconde As Action = Sub() Tic(f, "Timer5")
         Dim barre As Action = Sub() Appel(f, "OnKeyPress", New KeyPressEventArgs("/"c))
-        barre() : seconde() : seconde()             ' une pression trop ancienne est oubliée
+        barre() : seconde()                         ' une pression trop ancienne est oubliée
         barre() : barre()
         Assert.Equal(avant, Arrets.Length)
         barre()
