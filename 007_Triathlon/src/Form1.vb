@@ -848,7 +848,7 @@ Public Class Form1
 
     MajMoy()
     SerieComposee = ""
-    ' A series typed before a correction stays shown, for Enter to validate it.
+    ' A series typed before a correction stays shown.
     If Corrige = "" Then LblEncour.Text = ""
     If JoueurEnCours = 1 Then
       ImgBlanc.Visible = True
@@ -929,7 +929,8 @@ Public Class Form1
     End If
 
     Corrige = ""
-    SerieComposee = ""
+    ' After a correction, the series typed before it goes on from what LblEncour still shows.
+    SerieComposee = If(LblEncour.Text = "0", "", LblEncour.Text)
     LblCorrige.Text = ""
     LblCorrige.Visible = False
     ActiveControl = LblEncour

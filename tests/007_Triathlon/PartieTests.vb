@@ -107,7 +107,7 @@ Public Class PartieTests
     Public Sub Corriger_un_score_sans_compter_de_reprise()
         If Relance() Then Return
         Dim f As Triathlon.Form1 = Lance()
-        Tape(f, "12E7")                              ' 7 : série de l'équipe 2 en attente
+        Tape(f, "12E3")                              ' 3 : série de l'équipe 2 en attente
         Souris(Ctl(f, "LblSco11"), MouseButtons.Right)
         Assert.True(Ctl(f, "LblCorrige").Visible)
         Assert.Equal("?", Texte(f, "LblCorrige"))
@@ -118,8 +118,8 @@ Public Class PartieTests
         Assert.Equal("25,00", Texte(f, "LblMoyenne11"))
         Assert.False(Ctl(f, "LblCorrige").Visible)
         Assert.True(Ctl(f, "ImgJaune").Visible)
-        Tape(f, "E")
-        Assert.Equal("7", Texte(f, "LblSco21"))
+        Tape(f, "2E")                                ' la série 3 reprend
+        Assert.Equal("32", Texte(f, "LblSco21"))
         Souris(Ctl(f, "LblSco21"), MouseButtons.Right)
         Tape(f, "E")                                 ' rien de tapé : 0
         Assert.Equal("0", Texte(f, "LblSco21"))
