@@ -112,6 +112,17 @@ Public Module Aide
         End Using
     End Sub
 
+    ''' <summary>Joue l'action pendant que ce fichier du dossier de l'exe est mis de côté.</summary>
+    Public Sub SansFichier(fichier As String, action As Action)
+        Dim chemin As String = IO.Path.Combine(Application.StartupPath, fichier)
+        IO.File.Move(chemin, chemin & ".bak")
+        Try
+            action()
+        Finally
+            IO.File.Move(chemin & ".bak", chemin)
+        End Try
+    End Sub
+
     ''' <summary>Les appels reçus par le remplaçant de shutdown.exe (stubs/shutdown.log, à côté du
     ''' dossier Windows que /Windows désigne).</summary>
     Public Function Arrets() As String()

@@ -104,14 +104,7 @@ Public Class MatchTests
     <Fact>
     Public Sub Sans_photo_pour_Personne_le_tableau_s_ouvre()
         If Relance() Then Return
-        Dim photo As String = Path.Combine(Application.StartupPath, "Joueurs", "Personne.jpg")
-        File.Move(photo, photo & ".bak")
-        Try
-            Dim f As Snooker.Form1 = Lance()
-            Assert.Equal("PERSONNE", Ctl(f, "CboNomJ1").Text)
-        Finally
-            File.Move(photo & ".bak", photo)
-        End Try
+        SansFichier(Path.Combine("Joueurs", "Personne.jpg"), Sub() Assert.Equal("PERSONNE", Ctl(Lance(), "CboNomJ1").Text))
     End Sub
 
     <Fact>

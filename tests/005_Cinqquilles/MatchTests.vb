@@ -80,14 +80,7 @@ Public Class MatchTests
     <Fact>
     Public Sub Sans_photo_pour_Personne_le_tableau_s_ouvre()
         If Relance() Then Return
-        Dim photo As String = Path.Combine(Application.StartupPath, "Joueurs", "Personne.jpg")
-        File.Move(photo, photo & ".bak")
-        Try
-            Dim f As Cinqquilles.Form1 = Lance()
-            Assert.Equal("Personne", Texte(f, "LblNom1"))
-        Finally
-            File.Move(photo & ".bak", photo)
-        End Try
+        SansFichier(Path.Combine("Joueurs", "Personne.jpg"), Sub() Assert.Equal("Personne", Texte(Lance(), "LblNom1")))
     End Sub
 
     <Fact>
