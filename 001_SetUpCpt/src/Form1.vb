@@ -89,17 +89,15 @@ Public Class Form1
     End Sub
 
     Private Sub ActionInstal()
-        Dim tmpres As DialogResult : Dim Kels As Boolean = False
+        Dim tmpres As DialogResult
         Select Case Action
             Case 1 'Desinstall
                 tmpres = MessageBox.Show("Voulez-vous vraiment désinstaller", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If tmpres = DialogResult.Yes Then
-                    ' Type 2 is DriveType.Removable.
-                    Call KelDriv(2, "Aucun Support externe détecté", "Inserrer une clé et réessayer")
+                    Call KelDriv(IO.DriveType.Removable, "Aucun Support externe détecté", "Inserrer une clé et réessayer")
                 End If
             Case 2 'Reinstall
-                ' Type 3 is DriveType.Fixed.
-                Call KelDriv(3, "Aucun Support interne détecté", "")
+                Call KelDriv(IO.DriveType.Fixed, "Aucun Support interne détecté", "")
                 ' The drive is forced to C:\ whatever fixed drive KelDriv listed.
                 UniteChx = "C:\"
                 Dim TmpDate As DateTime = Donnedate()
@@ -124,14 +122,14 @@ Public Class Form1
         '-------------------------------Affectation des variables d'instal------------------------------------'
         UniteChx = CboChx.Text
         '-------------------------------Contrôle de l'espace de la clé----------------------------'
-        Dim MemTot As Double = MemDispo()
+        Dim MemLibre As Double = MemDispo()
         Dim ClaTaill As New DossierTaille
         Call ClaTaill.Taille_dossier(Cheminorg)
-        Dim BuffTai As Double = ClaTaill.GetTailledDir()
+        Dim TailleAppli As Double = ClaTaill.GetTailledDir()
         '---------------------------------------------------------------------------------------------'
-        If MemTot > BuffTai + 100000 Then : Secur.ForInstYN = 2 : Secur.CreeFichier()
+        If MemLibre > TailleAppli + 100000 Then : Secur.ForInstYN = 2 : Secur.CreeFichier()
             'Copie du répértoire d'installation
-            Dim result As Boolean = CopyDir(New IO.DirectoryInfo(Cheminorg), New IO.DirectoryInfo(UniteChx & "ABF"))
+            Call CopyDir(New IO.DirectoryInfo(Cheminorg), New IO.DirectoryInfo(UniteChx & "ABF"))
             Call CopieDir(Cheminorg, UniteChx & "ABF")
             ' This stamp on the copied key file is what Form1_Load later reads as LecturDate when
             ' the program runs from that drive.
@@ -207,21 +205,21 @@ Public Class Form1
 #End Region
 
 #Region "Affichage des Lecteurs"
-    Private Function AffDrives(Tipe As Integer) As Boolean
+    Private Function AffDrives(TypeLecteur As IO.DriveType) As Boolean
         Dim Rep As Boolean = False
         CboChx.Items.Clear()
-        For Each Drivers As IO.DriveInfo In My.Computer.FileSystem.Drives
+        For Each Lecteur As IO.DriveInfo In My.Computer.FileSystem.Drives
             ' Drives that are not ready are skipped, so an empty card reader is not offered.
-            If Drivers.IsReady Then : If Drivers.DriveType = Tipe Then : CboChx.Items.Add(Drivers.Name) : Rep = True : End If : End If
+            If Lecteur.IsReady Then : If Lecteur.DriveType = TypeLecteur Then : CboChx.Items.Add(Lecteur.Name) : Rep = True : End If : End If
         Next
         Return Rep
     End Function
 
-    Private Sub KelDriv(Tipdrv As Integer, Mes1 As String, Mes2 As String)
+    Private Sub KelDriv(TypeLecteur As IO.DriveType, Mes1 As String, Mes2 As String)
         'recherche du lecteur en fonction du type
-        Dim tmpres As Boolean = False : Dim CptAct As Integer
+        Dim tmpres As Boolean = False
         ' This repeats until a ready drive of the type is found. Cancel ends the program.
-        Do Until tmpres : tmpres = AffDrives(Tipdrv)
+        Do Until tmpres : tmpres = AffDrives(TypeLecteur)
             If tmpres = False Then : Dim rep = MessageBox.Show(Mes1, Mes2, MessageBoxButtons.RetryCancel, MessageBoxIcon.Information)
                 If rep = DialogResult.Cancel Then : End : End If
             End If
