@@ -4,11 +4,8 @@ Public Class Form1
 
     Inherits System.Windows.Forms.Form
 
-    Dim TxtFile As String
-    Dim IniFile As String
     Dim PathImage As String
     Dim PathIni As String
-    Dim PathFlag As String
     Dim PathLst As String
 
     Public Shared Property Cheminorg As String
@@ -17,7 +14,6 @@ Public Class Form1
     ''' </summary>
     Protected Friend Const ColRoug As String = "255,0,0"
     Protected Friend Const ColVert As String = "0,255,0"
-    Protected Friend Const Repetmax As Integer = 3
     Dim Trigger5 As Integer
     Dim CptInact As Integer
     Dim TabloPhoto As String()
@@ -29,10 +25,8 @@ Public Class Form1
     Dim PathJoueur As String
     Dim PathPays As String
     Dim TabData() As String
-    Dim Sttrig As String
-    Dim Sttrig2 As String
+    Dim CheminImage As String
     Dim i As Integer
-    Dim j As Integer
     Dim BckColPnls As String
     Dim FonColPnls As String
     Dim ForcolNom1 As String
@@ -41,7 +35,6 @@ Public Class Form1
     Dim MemotxtNom1 As String
     Dim MemotxtNom2 As String
     Dim MemotxtScore As String
-    Dim MemotxtSerie As String
     Dim MemotxtBest As String
     Dim MemotxtSet As String
     Dim MemotxtEcar As String
@@ -55,7 +48,7 @@ Public Class Form1
     Dim ListeImages As String()
     Dim LocPnlClavier As String
     Dim SizPnlClavier As String
-    Dim LKK As Integer
+    Dim LargeurTouche As Integer
     Dim Posb As Integer
     Dim Labelecar As String
     Dim Labelrest As String
@@ -166,9 +159,9 @@ Public Class Form1
                                             Explode(rangtrtd, ",")
                                             Me.BackColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
                                         Case "PICTURE"
-                                            Sttrig = PathImage & rangtrtd
-                                            If System.IO.File.Exists(Sttrig) Then
-                                                Me.BackgroundImage = System.Drawing.Image.FromFile(Sttrig)
+                                            CheminImage = PathImage & rangtrtd
+                                            If System.IO.File.Exists(CheminImage) Then
+                                                Me.BackgroundImage = System.Drawing.Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         Case "DELAI"
@@ -308,19 +301,19 @@ Public Class Form1
             Select Case Prefixe
                 Case "PNL"
                     Dim pnlObj As Control = New Panel()
-                    pnlObj.Name = Objettst.ToString
+                    pnlObj.Name = Objettst
                     Me.Controls.Add(pnlObj)
                 Case "LBL"
                     Dim lblObj As Control = New Label()
-                    lblObj.Name = Objettst.ToString
+                    lblObj.Name = Objettst
                     Me.Controls.Add(lblObj)
                 Case "IMG"
                     Dim picObj As Control = New PictureBox()
-                    picObj.Name = Objettst.ToString
+                    picObj.Name = Objettst
                     Me.Controls.Add(picObj)
                 Case "PIC"
                     Dim ImgObj As Control = New PictureBox()
-                    ImgObj.Name = Objettst.ToString
+                    ImgObj.Name = Objettst
                     Me.Controls.Add(ImgObj)
             End Select
         End If
@@ -634,13 +627,13 @@ Public Class Form1
     End Sub
 
     Private Sub LiberFree(Tipfree As Boolean)
-        Dim Traget As String = PathImage & ListeImages(8)
-        If Tipfree Then Traget = PathImage & ListeImages(19)
+        Dim ImageFree As String = PathImage & ListeImages(8)
+        If Tipfree Then ImageFree = PathImage & ListeImages(19)
         For Each ctrl As PictureBox In PnlClavier.Controls
             ' Only key 8 is changed. It shows the free-ball image after a foul and the
             ' no-free-ball image otherwise.
             If ctrl.Name = "8" Then
-                ctrl.BackgroundImage = System.Drawing.Image.FromFile(Traget)
+                ctrl.BackgroundImage = System.Drawing.Image.FromFile(ImageFree)
             End If
         Next
     End Sub
@@ -682,22 +675,22 @@ Public Class Form1
     Private Sub CalculReste()
         ' Every counted entry removes 8 from the 147 maximum, one red plus the black. Example:
         ' with 5 entries counted, 147 - 40 = 107 remains.
-        Dim Poinfaute = TabloEntrees * 8
+        Dim PointsJoues = TabloEntrees * 8
         If Phasefinale = False Then
             ' A red potted while a red is due removes only its own point, and the entry is not
             ' counted yet. Otherwise the full 8 is taken and the entry counter advances.
             If Billeajouer = 1 And MemoTouche = 1 Then
-                Poinfaute += 1
+                PointsJoues += 1
             Else
-                Poinfaute += 8
+                PointsJoues += 8
                 TabloEntrees += 1
                 If Not Markfaute Then Affbill(0)
             End If
         Else
-            Poinfaute += Cumulbillecolor
+            PointsJoues += Cumulbillecolor
         End If
-        ValRest = 147 - Poinfaute
-        LblRest.Text = (Labelrest & ValRest).ToString
+        ValRest = 147 - PointsJoues
+        LblRest.Text = Labelrest & ValRest
     End Sub
 
     ''' <summary>
@@ -880,8 +873,8 @@ Public Class Form1
     Private Sub ConstruitPnlBille()
         Dim Cptimg As Integer
         ' This depends on the keypad size, so it must run after ConstruitClavier. Example: a
-        ' 936-pixel keypad gives LKK = 936 / 9 - 4 = 100.
-        LKK = CInt(PnlClavier.Width / PnlClavier.ColumnCount) - 4
+        ' 936-pixel keypad gives LargeurTouche = 936 / 9 - 4 = 100.
+        LargeurTouche = CInt(PnlClavier.Width / PnlClavier.ColumnCount) - 4
         PnlBilles.Height = ImgBille.Height
         PnlBilles.Width = CInt((PnlClavier.Width - 4) / PnlClavier.ColumnCount) * 7
         Dim hh As Integer = ImgBille.Height
@@ -897,7 +890,7 @@ Public Class Form1
                 .Size = New Size(ww, hh)
                 .Name = Cptimg.ToString
                 .Visible = True
-                .Location = New Point(Posb + (Cptimg - 1) * (LKK + 1), 1)
+                .Location = New Point(Posb + (Cptimg - 1) * (LargeurTouche + 1), 1)
                 If File.Exists(PathImage & Tablocolorbille(Cptimg)) Then
                     .BackgroundImage = System.Drawing.Image.FromFile(PathImage & Tablocolorbille(Cptimg))
                     .BackgroundImageLayout = ImageLayout.Stretch
@@ -968,15 +961,10 @@ Public Class Form1
     ''' Every call replaces the shared TabData, so read its items before the next Explode.
     ''' </summary>
     Private Sub Explode(chaine As String, sep As String)
-        TabData = Nothing
-        ReDim TabData(0)
         TabData = Split(chaine, sep, , CompareMethod.Binary)
     End Sub
 
     Private Sub Abandon()
-        Dim valscore1 As Integer = CInt(LblScore1.Text)
-        Dim valscore2 As Integer = CInt(LblScore2.Text)
-
         ' The frame is credited to the player at the table before the turn passes.
         GestFrames()
 
