@@ -7,21 +7,13 @@ Imports System.Windows.Forms
 Public Class Form1
     Public ReadOnly osk As String = "C:\Windows\System32\osk.exe"
     ' Pour Windows 7
-    Dim TxtFile As String
-    Dim IniFile As String
     Dim PathImage As String
     Dim PathIni As String
-    Dim PathFlag As String
     Public Shared Property Cheminorg() As String
-    Protected Friend Const Formatmoy2 As String = "{0:0.00}"
-    Protected Friend Const Formatmoy3 As String = "{0:0.000}"
     Dim PathClub As String
     Dim PathJoueur As String
     Dim PathPays As String
     Dim fileNames As ReadOnlyCollection(Of String)
-    Dim DureeTimeOut As Integer
-    Dim TimeOutCpt As Integer
-    Dim DureeMatch As Integer
     Dim NbPoints As String
     Dim FotoJdefaut As String
     Dim FotoPdefaut As String
@@ -38,8 +30,7 @@ Public Class Form1
     Dim EspaceTO As String
     Dim PointsOrg As Integer
     Dim Nbtimout As Integer
-    Dim Sttrig As String
-    Dim CptIndex As Integer
+    Dim CheminImage As String
     Dim IniCbo As Boolean
     Dim MiTan As Integer
     Dim RestScor() As Integer
@@ -151,14 +142,11 @@ Public Class Form1
         Me.Visible = True
     End Sub
     Private Sub Read_pool()
-        Dim fs As FileStream
         Dim PrTxt As String
-        Dim VarTxt As String
         Dim LigneLue As String
         Dim Soustype As String
         Dim ModifTxt As String
         Dim Fonte As FontStyle
-        Dim EtPolice As Label
 
         If Not File.Exists(PathIni) Then
             MessageBox.Show(PathIni & " Introuvable !")
@@ -169,10 +157,8 @@ Public Class Form1
             Using sr As StreamReader = File.OpenText(PathIni)
 
                 PrTxt = ""
-                VarTxt = ""
                 LigneLue = ""
                 Soustype = ""
-                EtPolice = New Label
                 Do
                     PrTxt = ""
                     ModifTxt = ""
@@ -216,9 +202,9 @@ Public Class Form1
                                             Explode(ModifTxt, ",")
                                             Me.BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                         Case "PICTURE"
-                                            Sttrig = PathImage & ModifTxt
-                                            If File.Exists(Sttrig) = True Then
-                                                Me.BackgroundImage = System.Drawing.Image.FromFile(Sttrig)
+                                            CheminImage = PathImage & ModifTxt
+                                            If File.Exists(CheminImage) = True Then
+                                                Me.BackgroundImage = System.Drawing.Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                     End Select
@@ -348,13 +334,11 @@ Public Class Form1
         CboimaJ2.Items.Clear()
         CboimaJ3.Items.Clear()
         CboimaJ4.Items.Clear()
-        Dim NomEtPath As String
         Dim fileNameJ As ReadOnlyCollection(Of String)
         fileNameJ = My.Computer.FileSystem.GetFiles(PathJ, FileIO.SearchOption.SearchTopLevelOnly, "*.*")
         For Each foundFile As String In fileNameJ
             Dim Nom As String
-            NomEtPath = foundFile
-            Nom = RetourNom(NomEtPath)
+            Nom = RetourNom(foundFile)
             CboimaJ1.Items.Add(Nom)
             CboimaJ2.Items.Add(Nom)
             CboimaJ3.Items.Add(Nom)
@@ -530,9 +514,7 @@ Public Class Form1
     ''' system it runs on. For example, "C:\x\Clubs\a.png" gives "a.png".
     ''' </summary>
     Private Function RetourNom(ByVal ChnPath As String) As String
-        Dim Nom As String
-        Nom = IO.Path.GetFileName(ChnPath)
-        Return Nom
+        Return IO.Path.GetFileName(ChnPath)
     End Function
     Private Sub ImgTirage_Click(sender As Object, e As EventArgs) Handles ImgTirage.Click
         ' The array must be reset to zeros, because each slot is drawn again only while it still
@@ -652,8 +634,6 @@ Public Class Form1
     ''' next Explode.
     ''' </summary>
     Private Sub Explode(ByVal chaine As String, ByVal sep As String)
-        TabData = Nothing
-        ReDim TabData(0)
         TabData = Split(chaine, sep)
     End Sub
     Private Sub Keyb()

@@ -4,21 +4,18 @@
 ''' </summary>
 Public Class Form2
     'Definition et attribution variables
-    Public Shared Property TxtFile As String
     Public Shared Property IniFile As String
     Public Shared Property PathImage As String
     Public Shared Property PathIni As String
     Public Shared Property PathFlag As String
     Public Shared Property Cheminorg As String
-    Protected Friend Const Formatmoy2 As String = "{0:0.00}" 'format dans lequel sera la moyenne
-    Protected Friend Const Formatmoy3 As String = "{0:0.000}" 'format dans lequel sera la serie
     Dim TabData As String()
-    Dim Sttrig, Sttrig2 As String
+    Dim CheminImage As String
     ''' <summary>
     ''' i is a form field used by every For loop here. A method called from inside such a loop that
     ''' also loops on i would change the outer loop's counter.
     ''' </summary>
-    Dim i, j As Integer
+    Dim i As Integer
     ''' <summary>
     ''' Holds 1 to 4; Init sets 1 and Validation wraps 4 back to 1. Index 0 of the per-player arrays
     ''' is never used.
@@ -27,7 +24,7 @@ Public Class Form2
     Dim Points(1) As Integer
     Dim Reprises(1) As Integer
     Dim Timeoutdispo(1) As Integer
-    Dim TempsLatence, CompteurLatence, DecTmpoEvo, TmpEvo As Integer
+    Dim DecTmpoEvo, TmpEvo As Integer
     ''' <summary>
     ''' Timeout length in seconds, set outside this form; PositChrono and Timer2_Tick multiply it by
     ''' 10 to count tenths.
@@ -74,7 +71,7 @@ Public Class Form2
 #End Region
 
 #Region "init et read ini"
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'ini des chemins
         Cheminorg = Application.StartupPath
         PathImage = Cheminorg & "\Images\"
@@ -151,7 +148,6 @@ Public Class Form2
                     'Declaration des variables
                     Dim ln As String, Propriete As String = "", Sub1 As String = "", Vals As String = ""
 
-                    Dim mytry As New Label
                     'lecture
                     Do
                         ' Propriete is cleared on every line so a section header line does not
@@ -195,9 +191,9 @@ Public Class Form2
                                                 '(listage => reprise de la couleur de fond Pfond)
                                                 Me.BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                             Case "PICTURE" 'Ini Picture
-                                                Sttrig = Cheminorg & "\" & Vals
-                                                If IO.File.Exists(Sttrig) Then
-                                                    Me.BackgroundImage = Bitmap.FromFile(Sttrig)
+                                                CheminImage = Cheminorg & "\" & Vals
+                                                If IO.File.Exists(CheminImage) Then
+                                                    Me.BackgroundImage = Bitmap.FromFile(CheminImage)
                                                     Me.BackgroundImageLayout = ImageLayout.Stretch
                                                 End If
                                             Case "TMPOAVSCO"
@@ -365,7 +361,6 @@ Public Class Form2
     ''' gras" gives "Arial", " 24", " gras".
     ''' </summary>
     Public Sub Explode(ByVal chaine As String, ByVal sep As String)
-        TabData = Nothing : ReDim TabData(0)
         TabData = Split(chaine, sep)
     End Sub
 #End Region
@@ -413,15 +408,14 @@ Public Class Form2
         For i = 1 To 4
             ' Panels are found by the names "Panel1" to "Panel4" among the form's direct controls,
             ' so they must keep those names and stay on the form itself.
-            Sttrig = i.ToString.Trim
-            With Me.Controls("Panel" & Sttrig)
+            With Me.Controls("Panel" & i)
                 If i = JoueurEnCours Then
                     'panel actif
                     Explode(BckColPanelA.Trim, ",")
                 Else
                     Explode(ColPNL(i).Trim, ",")
                 End If
-                Me.Controls("Panel" & Sttrig).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
+                .BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
             End With
         Next
     End Sub
@@ -878,8 +872,7 @@ Public Class Form2
         'Config des objets
         Dim tmpcol(2) As Integer
         For i = 1 To 4 'joueurs
-            Sttrig = i.ToString.Trim
-            With Me.Controls("Panel" & Sttrig)
+            With Me.Controls("Panel" & i)
                 Explode(ColPNL(i), ",")
                 .BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                 Explode(LocPNL(i), ",")
