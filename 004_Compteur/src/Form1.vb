@@ -15,10 +15,9 @@ Public Class Form1
 
     Private TabData() As String       'tableau de données
     Private Cheminorg As String         'chemin origine drive et fichier
-    Private PathIni As String
     Private PathImage As String           'chemin des images
     Private TxtFile As String             'chemin du fichier
-    Private Sttrig As String   'stock global travail
+    Private CheminImage As String
     Private MemoClav As Boolean
 
     'AFFICHAGE
@@ -53,9 +52,7 @@ Public Class Form1
     ''' </summary>
     Private DerPoint As String
     Private MemoJoueur As Integer
-    Private Const Repetmax = 3  ' à modifier en conséquence
     Private Trigger5 As Integer        'action bouton ON/OFF
-    Private Const ArrMar = True      ' aligne automatiquement la position joker comme le manche en cours (=marches d'escaliers)
 
     ''' <summary>
     ''' Player number, 1 to 4, whose name is being edited; 0 when none.
@@ -99,7 +96,7 @@ Public Class Form1
     'SUBS START
 
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim Result As Long, MonCode As String
+        Dim MonCode As String
         ' Images and the ini file are found relative to the executable's folder.
         Cheminorg = Application.StartupPath
 
@@ -155,8 +152,7 @@ Public Class Form1
     End Sub
 
     Private Sub Read_pool()
-        Dim txtline As String, Curlab As String, CurItem As String, pt As String
-        Dim NomLbl As String
+        Dim txtline As String, Curlab As String, CurItem As String
         Dim Modifts As System.Drawing.FontStyle
 
         Try
@@ -167,10 +163,7 @@ Public Class Form1
             Using S As StreamReader = File.OpenText(TxtFile) 'TxtFile repertoire\fichier.ini
                 Dim curLBL As String = ""
                 Curlab = ""      ' nom du label
-                pt = ""
                 CurItem = ""     ' variable préfixe et item
-                Dim b As System.Windows.Forms.Label
-                b = New Windows.Forms.Label
                 Do
                     Curlab = ""
                     CurItem = ""
@@ -217,9 +210,9 @@ Public Class Form1
                                             ' The form picture is looked up in the Images folder,
                                             ' while control pictures below are relative to the
                                             ' application folder.
-                                            Sttrig = PathImage & CurItem
-                                            If File.Exists(Sttrig) Then
-                                                Me.BackgroundImage = System.Drawing.Image.FromFile(Sttrig)
+                                            CheminImage = PathImage & CurItem
+                                            If File.Exists(CheminImage) Then
+                                                Me.BackgroundImage = System.Drawing.Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                     End Select
@@ -419,30 +412,29 @@ Public Class Form1
         NbrElem = NbrElem - 1  'soustrait 1 pour car le démarrage est en 1 et non en 0 dans l'affectation des ctrls
 
         For IncrLab = 1 To NbrElem
-            Sttrig = IncrLab.ToString.Trim
-            Controls(LblObj & Sttrig).BackColor = Color.FromArgb(BckColP1, BckColP2, BckColP3)
-            Controls(LblObj & Sttrig).ForeColor = Color.FromArgb(ForColP1, ForColP2, ForColP3)
+            Controls(LblObj & IncrLab).BackColor = Color.FromArgb(BckColP1, BckColP2, BckColP3)
+            Controls(LblObj & IncrLab).ForeColor = Color.FromArgb(ForColP1, ForColP2, ForColP3)
             ' A count of 4 after the decrement is what marks the player-row headers; any other
             ' count is laid out as a row of column headers.
             If NbrElem = 4 Then       'hauteur ligne tete sur 4 joueurs
-                Controls(LblObj & Sttrig).Width = TailletetL
-                Controls(LblObj & Sttrig).Top = locy + TailleCely * (IncrLab) - Tl
-                Controls(LblObj & Sttrig).Left = Locx
+                Controls(LblObj & IncrLab).Width = TailletetL
+                Controls(LblObj & IncrLab).Top = locy + TailleCely * (IncrLab) - Tl
+                Controls(LblObj & IncrLab).Left = Locx
                 ' The row header takes the player's name from LblNomJ and keeps a copy in
                 ' MemoLblJoueur, which needs indices 1 to 4.
-                Controls(LblObj & Sttrig).Text = Controls("LblNomJ" & Sttrig).Text      'application nom joueur dans lable
-                MemoLblJoueur(IncrLab) = (Controls("LblNomJ" & Sttrig).Text)
-                Controls(LblObj & Sttrig).Height = TailleCely
+                Controls(LblObj & IncrLab).Text = Controls("LblNomJ" & IncrLab).Text      'application nom joueur dans lable
+                MemoLblJoueur(IncrLab) = (Controls("LblNomJ" & IncrLab).Text)
+                Controls(LblObj & IncrLab).Height = TailleCely
             Else
-                Controls(LblObj & Sttrig).Width = TailleCelx
-                Controls(LblObj & Sttrig).Top = locy
-                Controls(LblObj & Sttrig).Left = Locx + TailleCelx * (IncrLab) + Tc
-                Controls(LblObj & Sttrig).Height = Tailletet
+                Controls(LblObj & IncrLab).Width = TailleCelx
+                Controls(LblObj & IncrLab).Top = locy
+                Controls(LblObj & IncrLab).Left = Locx + TailleCelx * (IncrLab) + Tc
+                Controls(LblObj & IncrLab).Height = Tailletet
             End If
             Explode(Fonte, ",")
             If UCase(TabData(2).Trim) = "GRAS" Then Modifts = FontStyle.Bold Else If UCase(TabData(2).Trim) = "NORMAL" Then Modifts = FontStyle.Regular
             Dim monPoliceA As New Font(TabData(0).Trim, CInt(TabData(1)), Modifts)
-            Controls(LblObj & Sttrig).Font = monPoliceA
+            Controls(LblObj & IncrLab).Font = monPoliceA
         Next
         Controls("LblSel1").BackColor = System.Drawing.Color.FromArgb(255, 0, 0) 'joueur en cours
         Controls("LblSel2").BackColor = System.Drawing.Color.FromArgb(255, 0, 0)
@@ -547,7 +539,7 @@ Public Class Form1
 
 
     Private Sub labelList_MouseAct(ByVal sender As Object, e As System.Windows.Forms.MouseEventArgs)
-        Dim x As Integer, MyChaine As String, MonCtl As String
+        Dim x As Integer, MonCtl As String
         Dim Ch As String = DirectCast(sender, Label).Name
         ' Binary comparison is case-sensitive, so the lowercase "l" of "Lbl" never matches. Only
         ' cells whose row number equals the current player react: player 2 can click LblL2C7 but
@@ -611,7 +603,6 @@ Public Class Form1
         If Trigger5 = 2 Then
             Trigger5 = 0
             Timer5.Enabled = False
-            Dim Open As Boolean = True
             Process.Start("C:\Windows\System32\shutdown.exe", "-s -t 3")
         Else
             Trigger5 += 1
@@ -635,12 +626,10 @@ Public Class Form1
     End Sub
 
     Private Sub TxtBoxNom_TextChanged(sender As System.Object, e As System.EventArgs) Handles TxtBoxNom.TextChanged  ' gere l'update des labels
-        Dim Sttrig As String   'stock global travail
-        Sttrig = LabelMod.ToString.Trim
         ' Each keystroke updates both the score-row header and the name label of the player picked
         ' by LabelMod.
-        Controls("LblJ" & Sttrig).Text = Controls("TxtBoxNom").Text
-        Controls("LblNomJ" & Sttrig).Text = Controls("TxtBoxNom").Text
+        Controls("LblJ" & LabelMod).Text = Controls("TxtBoxNom").Text
+        Controls("LblNomJ" & LabelMod).Text = Controls("TxtBoxNom").Text
 
     End Sub
 
@@ -792,7 +781,6 @@ Public Class Form1
     Private Sub Explode(ByVal chaine As String, ByVal sep As String)
         ' TabData is shared: each call replaces it, so callers read the parts they need before the
         ' next Explode.
-        ReDim TabData(0)        'tableau de données
         TabData = Split(chaine, sep) 'sep est separateur
     End Sub
 
