@@ -1,15 +1,11 @@
 Partial Public Class Form1
 
-    Private TxtFile As String
-    Private IniFile As String
     Private PathImage As String
     Private PathIni As String
-    Private PathFlag As String
     Private PathLst As String
 
     'In School Version we must change runtime path....
     Public Shared Property Cheminorg As String
-    Protected Friend Const Formatmoy2 As String = "{0:0.00}"
     Protected Friend Const Formatmoy3 As String = "{0:0.000}"
     ' Couleurs
     Protected Friend Const ColRoug As String = "255,0,0"
@@ -19,17 +15,14 @@ Partial Public Class Form1
     Private TabloPhoto() As String
     Private TabloFlag() As String
     Private TabloNom() As String
-    Private tempsechauffe As Integer
     Private PathClub As String
     Private PathJoueur As String
     Private PathPays As String
     Private TabData() As String
     Private SerieComposee As String
     Private CompteurLatence As Integer
-    Private Sttrig As String
-    Private Sttrig2 As String
+    Private CheminImage As String
     Private i As Integer
-    Private j As Integer
     Private BckColPnls As String
     Private FonColPnls As String
     Private ForcolNom1 As String
@@ -41,9 +34,6 @@ Partial Public Class Form1
     Private PosScor5 As String
     Private Trigger5 As Integer
     ' Variables pour le remplissage de la feuille
-    Protected Friend Const Repetmax As Integer = 3 'nombre de tirs/joueurs par page
-    Protected Friend Const NbRepMax As Integer = 5 'nombre ligne maxi du Pnl score
-    Private Const ArrMar As Boolean = True
 
     Private Clavieractif As Integer
     Private TempsLatence As Integer
@@ -51,7 +41,6 @@ Partial Public Class Form1
     Private LocPnlClavier As String ' Coordonnées Top, Left du Pnl Clavier
     Private SizPnlClavier As String ' Coordonnes Width, Height du Pnl Clavier
     Private LocPnlClavierSTD As String ' Coordonnées Top, Left du Pnl ClavierSTD
-    Private SizPnlClavierSTD As String ' Coordonnes Width, Height du Pnl ClavierSTD
     Private Separat As String ' Séparateur entre les deux zones de scores par reprise
     Private LblResult1 As New List(Of Label) ' label resultats joueurs
     Private LblResult2 As New List(Of Label) ' label resultats joueurs
@@ -59,7 +48,6 @@ Partial Public Class Form1
     Private NbTempsEchau As String ' Nombre mn Echauffement
     Private TanEchauff As Integer  ' Echauffement en secondes
     Private DecomptEchauff As Integer  ' Echauffement en secondes
-    Private lblfinmatch As String ' Message de fin de partie
     ' Variables Prametres Generaux
     Private NbSet As String ' Nombre de sets dispo pour cbo
     Private NbPoin As String ' nombre de points pour cbo
@@ -79,7 +67,6 @@ Partial Public Class Form1
         PathJoueur = Cheminorg + "\Joueurs\"
         PathPays = Cheminorg + "\Pays\"
         PathLst = Cheminorg + "\LstJoueurs.csv"
-        ListeImages = Nothing
         ' There are 36 slots (0 to 35) filled by the IMAGE keys. Slot 25 and slots 32 to 35 are
         ' never set by the ini.
         ListeImages = New String(35) {}
@@ -177,14 +164,13 @@ Partial Public Class Form1
                                         Case "SIZE"
                                             Explode(valeur, ",")
                                             Me.Size = New System.Drawing.Size(CInt(TabData(0)), CInt(TabData(1)))
-                                            'la suite est amelioree par rapport au cahier d'exemple page 65 du problème 1
                                         Case "BACKCOLOR"
                                             Explode(valeur, ",")
                                             Me.BackColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
                                         Case "PICTURE"
-                                            Sttrig = PathImage + valeur
-                                            If System.IO.File.Exists(Sttrig) Then
-                                                Me.BackgroundImage = System.Drawing.Image.FromFile(Sttrig)
+                                            CheminImage = PathImage + valeur
+                                            If System.IO.File.Exists(CheminImage) Then
+                                                Me.BackgroundImage = System.Drawing.Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         Case "TMPOHOT"
@@ -377,7 +363,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Board_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
-        ' Nb de SEPTS, Nb de PT POUR GAGNER LE SET, 
+        ' Nb de SETS, Nb de PT POUR GAGNER LE SET, 
         If LblFinPartie.Visible Then Exit Sub
         ' KeyPress delivers characters, not key codes, so codes 33 to 41 are punctuation
         ' characters. None of the empty cases has any effect.
@@ -601,8 +587,6 @@ Partial Public Class Form1
     Private Sub Explode(ByVal chaine As String, ByVal sep As String)
 
         ' proc pour qu'à partir d'une chaine avec un separateur "sep", on recupere les infos dans le tabData
-        TabData = Nothing
-        ReDim TabData(0)
         TabData = Split(chaine, sep)
 
     End Sub
@@ -623,7 +607,7 @@ Partial Public Class Form1
         NombreSet = CInt(CboNbSet.SelectedItem)
         DessinPoinSet(NombreSet)
     End Sub
-    Private Sub DessinPoinSet(ByVal NbSept As Integer)
+    Private Sub DessinPoinSet(ByVal NbSets As Integer)
         ' on initialise et supprime tout
         PnlScores.Controls.Clear()
         ' On construit le score
@@ -664,50 +648,49 @@ Partial Public Class Form1
         WidLabReel = Lab.Width
         HatLab = Lab.Height
         '
-        Dim LargPnl As Integer = NbSept * WidLabReel + (NbSept - 1) * WidLab + (NbSept - 1) * Marge
+        Dim LargPnl As Integer = NbSets * WidLabReel + (NbSets - 1) * WidLab + (NbSets - 1) * Marge
         ' With a cell height of 70 the panel is 2*70 + 2*15 + 5 + 2*5 = 185 high.
         Dim HautPnl As Integer = 2 * HatLab + 2 * HatLblSet + HatSepar + 2 * Marge
-        ' ajout par rapport au cahier d'exemple page 65 du problème 1
         PnlScores.Size = New System.Drawing.Size(LargPnl, HautPnl)
-        ' Only 1, 3 and 5 sets have a position key and filled winr entries, so the set list in the
+        ' Only 1, 3 and 5 sets have a position key and filled PosSets entries, so the set list in the
         ' ini should contain only these values.
-        If NbSept = 1 Then
+        If NbSets = 1 Then
             Explode(PosScor1, ",")
-        ElseIf NbSept = 3 Then
+        ElseIf NbSets = 3 Then
             Explode(PosScor3, ",")
-        ElseIf NbSept = 5 Then
+        ElseIf NbSets = 5 Then
             Explode(PosScor5, ",")
         End If
         PnlScores.Location = New System.Drawing.Point(CInt(TabData(0)), CInt(TabData(1)))
         ' matrice des leblsets / score /separateur
-        Dim winr(5, 3, 5) As Integer
-        winr(1, 1, 0) = Marge
-        winr(1, 1, 1) = Marge + HatLab + HatLblSet
-        winr(1, 2, 0) = Marge
-        winr(1, 1, 2) = winr(1, 1, 1) + HatSepar + HatLblSet
-        winr(3, 1, 0) = Marge
-        winr(3, 1, 1) = Marge + HatLab + HatLblSet
-        winr(3, 1, 2) = winr(3, 1, 1) + HatSepar + HatLblSet
-        winr(3, 2, 0) = Marge
-        winr(3, 2, 1) = Marge + WidLabReel + WidLab
-        winr(3, 2, 2) = winr(3, 2, 1) + WidLabReel + WidLab
-        winr(5, 1, 0) = Marge
-        winr(5, 1, 1) = Marge + HatLab + HatLblSet
-        winr(5, 1, 2) = winr(5, 1, 1) + HatSepar + HatLblSet
-        winr(5, 1, 3) = winr(5, 1, 2) + HatSepar + HatLblSet
-        winr(5, 1, 4) = winr(5, 1, 3) + HatSepar + HatLblSet
-        winr(5, 2, 0) = Marge
-        winr(5, 2, 1) = Marge + WidLabReel + WidLab
-        winr(5, 2, 2) = winr(5, 2, 1) + WidLabReel + WidLab
-        winr(5, 2, 3) = winr(5, 2, 2) + WidLabReel + WidLab
-        winr(5, 2, 4) = winr(5, 2, 3) + WidLabReel + WidLab
-        For i = 0 To NbSept - 1
+        Dim PosSets(5, 3, 5) As Integer
+        PosSets(1, 1, 0) = Marge
+        PosSets(1, 1, 1) = Marge + HatLab + HatLblSet
+        PosSets(1, 2, 0) = Marge
+        PosSets(1, 1, 2) = PosSets(1, 1, 1) + HatSepar + HatLblSet
+        PosSets(3, 1, 0) = Marge
+        PosSets(3, 1, 1) = Marge + HatLab + HatLblSet
+        PosSets(3, 1, 2) = PosSets(3, 1, 1) + HatSepar + HatLblSet
+        PosSets(3, 2, 0) = Marge
+        PosSets(3, 2, 1) = Marge + WidLabReel + WidLab
+        PosSets(3, 2, 2) = PosSets(3, 2, 1) + WidLabReel + WidLab
+        PosSets(5, 1, 0) = Marge
+        PosSets(5, 1, 1) = Marge + HatLab + HatLblSet
+        PosSets(5, 1, 2) = PosSets(5, 1, 1) + HatSepar + HatLblSet
+        PosSets(5, 1, 3) = PosSets(5, 1, 2) + HatSepar + HatLblSet
+        PosSets(5, 1, 4) = PosSets(5, 1, 3) + HatSepar + HatLblSet
+        PosSets(5, 2, 0) = Marge
+        PosSets(5, 2, 1) = Marge + WidLabReel + WidLab
+        PosSets(5, 2, 2) = PosSets(5, 2, 1) + WidLabReel + WidLab
+        PosSets(5, 2, 3) = PosSets(5, 2, 2) + WidLabReel + WidLab
+        PosSets(5, 2, 4) = PosSets(5, 2, 3) + WidLabReel + WidLab
+        For i = 0 To NbSets - 1
 
             ' ajoute les labels relatifs aux resultats
             LblResult1.Add(New Label)
             PnlScores.Controls.Add(LblResult1.Item(i))
             With LblResult1.Item(i)
-                .Location = New Point(winr(NbSept, 2, i), winr(NbSept, 1, 0))
+                .Location = New Point(PosSets(NbSets, 2, i), PosSets(NbSets, 1, 0))
                 .Size = New Size(WidLabReel, HatLab)
                 .Name = (10 + i).ToString
                 .ForeColor = Color.FromArgb(Forcol1, Forcol2, Forcol3)
@@ -734,7 +717,7 @@ Partial Public Class Form1
             Dim ImCl As System.Windows.Forms.PictureBox
             ImCl = New System.Windows.Forms.PictureBox
             With ImCl
-                .Location = New Point(winr(NbSept, 2, i), winr(NbSept, 1, 1))
+                .Location = New Point(PosSets(NbSets, 2, i), PosSets(NbSets, 1, 1))
                 .Size = New Size(WidLabReel, HatSepar)
                 .Name = (6).ToString
                 If (System.IO.File.Exists(Cheminorg + "\" + Separat)) Then
@@ -750,7 +733,7 @@ Partial Public Class Form1
 
             With LblResult2.Item(i)
                 .Size = New Size(WidLabReel, HatLab)
-                .Location = New Point(winr(NbSept, 2, i), winr(NbSept, 1, 2))
+                .Location = New Point(PosSets(NbSets, 2, i), PosSets(NbSets, 1, 2))
                 .Name = (20 + i).ToString
                 .ForeColor = Color.FromArgb(Forcol21, Forcol22, Forcol23)
                 .Text = "00"
@@ -1212,7 +1195,6 @@ Partial Public Class Form1
             Case 2
                 Trigger5 = 0
                 Timer5.Enabled = False
-                Dim TestBool As Boolean = True
                 Process.Start("C:\Windows\System32\shutdown.exe", "-s -t 3")
             Case Else
                 Trigger5 += 1
