@@ -6,21 +6,13 @@ Imports System.Drawing.Imaging
 Public Class Form1
 
 
-    Dim TxtFile As String   ' déclaration d'une variable pour l'écriture d'un fichier texte
-    Dim IniFile As String
     Dim PathImage As String ' déclaration d'une variable pour le chemin des Images
     Dim PathIni As String ' déclaration d'une variable pour le chemin du Fichier ini
-    Dim PathFlag As String
-    Dim PathLst As String
     Public Shared Property Cheminorg As String
-    Dim Sttrig As String
-    Dim i, j As Integer
-    Dim Dossier As String
-    Dim longueur As String
-    Dim creation As String
+    Dim CheminImage As String
+    Dim i As Integer
     Dim Nomfic As String
     Dim Pos As Integer
-    Dim ligne As String
     Dim TabData() As String
     Dim DossierParan As String
     Dim TabPositImaAppli() As String
@@ -36,11 +28,9 @@ Public Class Form1
         PathImage = Cheminorg & "\Images\"
         PathIni = Cheminorg & "\ini\Plateforme.ini"
         '--------------------------------------------------
-        TabPositImaAppli = Nothing
         ' Slot 0 stays unused because tiles are numbered from 1.
         TabPositImaAppli = New String(1) {}
 
-        AppliExcept = Nothing
         ' Slot 0 is a placeholder, because exclusions are appended after it and Liste_dossier
         ' compares from index 1.
         AppliExcept = New String(0) {}
@@ -63,15 +53,15 @@ Public Class Form1
 
         Try
             Using lecture As StreamReader = File.OpenText(PathIni)
-                Dim ligne, Str2, Str3, StrObjet As String
-                Str2 = ""
-                Str3 = ""
+                Dim ligne, Cle, Valeur, StrObjet As String
+                Cle = ""
+                Valeur = ""
                 StrObjet = ""
 
                 Do
 
-                    Str2 = ""
-                    Str3 = ""
+                    Cle = ""
+                    Valeur = ""
                     ligne = lecture.ReadLine
 
                     ' Lines of two characters or fewer are skipped, including the Nothing returned
@@ -81,64 +71,64 @@ Public Class Form1
                             If Mid(ligne, 1, 1) = "[" Then
                                 ' IndexOf is zero-based, so for "[LblTitre]" it gives 9 and Mid
                                 ' takes the 8 characters after "[".
-                                StrObjet = Mid(ligne, 2, ligne.ToString.IndexOf("]") - 1)
+                                StrObjet = Mid(ligne, 2, ligne.IndexOf("]") - 1)
                                 Testobjet(StrObjet)
                             Else
                                 ' The key is everything up to the character just before "=", so
                                 ' lines read "Key = Value" with one space. In "Size = 10,20" the
                                 ' "=" is at index 5, which gives key "Size" and, after Trim, value
                                 ' "10,20".
-                                Str2 = Mid(ligne, 1, ligne.ToString.IndexOf("=") - 1)
-                                Str3 = Mid(ligne, ligne.ToString.IndexOf("=") + 2, Len(ligne))
+                                Cle = Mid(ligne, 1, ligne.IndexOf("=") - 1)
+                                Valeur = Mid(ligne, ligne.IndexOf("=") + 2, Len(ligne))
                             End If
-                            Str3 = Str3.Trim
-                            If Str2 <> "" Then
+                            Valeur = Valeur.Trim
+                            If Cle <> "" Then
 
 
                                 '-------------------------------------------------------------------------------------
                                 If UCase(StrObjet) = "ME" Then
-                                    Select Case UCase(Str2)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.Location = New Point(TabData(0), TabData(1))
                                         Case "SIZE"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.Size = New Size(TabData(0), TabData(1))
                                         Case "BACKCOLOR"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                         Case "PICTURE"
-                                            Sttrig = PathImage & Str3
-                                            If File.Exists(Sttrig) Then
-                                                Me.BackgroundImage = Image.FromFile(Sttrig)
+                                            CheminImage = PathImage & Valeur
+                                            If File.Exists(CheminImage) Then
+                                                Me.BackgroundImage = Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                     End Select
                                 Else
-                                    Select Case UCase(Str2)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.Controls(StrObjet).Location = New Point(TabData(0), TabData(1))
                                         Case "SIZE"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.Controls(StrObjet).Size = New Size(TabData(0), TabData(1))
                                         Case "BACKCOLOR"
                                             ' Exactly "0,0,0" means transparent here, so this key
                                             ' cannot make a control black.
-                                            If Str3 = "0,0,0" Then
+                                            If Valeur = "0,0,0" Then
                                                 Me.Controls(StrObjet).BackColor = Color.Transparent
                                             Else
-                                                Explode(Str3, ",")
+                                                Explode(Valeur, ",")
                                                 Me.Controls(StrObjet).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                             End If
                                         Case "FORECOLOR"
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             Me.Controls(StrObjet).ForeColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                         Case "TEXT"
-                                            Me.Controls(StrObjet).Text = Str3
+                                            Me.Controls(StrObjet).Text = Valeur
                                         Case "FONT"
                                             Dim DvlStyle As FontStyle
-                                            Explode(Str3, ",")
+                                            Explode(Valeur, ",")
                                             ' FONT needs name, size and style; a style other than
                                             ' GRAS or NORMAL leaves Regular.
                                             If UCase(TabData(2).Trim) = "GRAS" Then
@@ -149,36 +139,36 @@ Public Class Form1
                                             Dim DvlFont As New Font(TabData(0).Trim, CInt(TabData(1)), DvlStyle)
                                             Me.Controls(StrObjet).Font = DvlFont
                                         Case "VISIBLE"
-                                            Me.Controls(StrObjet).Visible = CBool(Str3)
+                                            Me.Controls(StrObjet).Visible = CBool(Valeur)
                                         Case "PICTURE"
                                             ' Control pictures are relative to the startup folder,
                                             ' while the form picture comes from Images.
-                                            If File.Exists(Cheminorg & "\" & Str3) Then
-                                                Me.Controls(StrObjet).BackgroundImage = Image.FromFile(Cheminorg & "\" & Str3)
+                                            If File.Exists(Cheminorg & "\" & Valeur) Then
+                                                Me.Controls(StrObjet).BackgroundImage = Image.FromFile(Cheminorg & "\" & Valeur)
                                                 Me.Controls(StrObjet).BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         Case "SIZEI"
-                                            TabTaillImaAppli = Str3
+                                            TabTaillImaAppli = Valeur
                                         Case "SIZEC"
-                                            TailleReduite = Str3
+                                            TailleReduite = Valeur
                                         Case "IMAREDUI"
-                                            AppliReduite = Str3
+                                            AppliReduite = Valeur
 
                                     End Select
                                 End If
 
                                 '----------------------------------------------------------------------------------
 
-                                If InStr(UCase(Str2), "LOCATIONI") > 0 Then
-                                    Explode(Str3, ";")
+                                If InStr(UCase(Cle), "LOCATIONI") > 0 Then
+                                    Explode(Valeur, ";")
                                     PositIma(TabData(0), CInt(TabData(1)))
                                 End If
 
                                 ' Any key containing EXCEPT, in any section, adds its value as one
                                 ' more excluded file name.
-                                If InStr(UCase(Str2), "EXCEPT") > 0 Then
+                                If InStr(UCase(Cle), "EXCEPT") > 0 Then
                                     System.Array.Resize(Of String)(AppliExcept, AppliExcept.Length + 1)
-                                    AppliExcept(AppliExcept.Length - 1) = Str3
+                                    AppliExcept(AppliExcept.Length - 1) = Valeur
 
                                 End If
 
@@ -228,19 +218,19 @@ Public Class Form1
             Select Case Mid(Objettst, 1, 3).ToUpper
                 Case "PNL"
                     Dim NewPNL As New Panel
-                    NewPNL.Name = Objettst.ToString
+                    NewPNL.Name = Objettst
                     Me.Controls.Add(NewPNL)
                 Case "LBL"
                     Dim NewLBL As New Label
-                    NewLBL.Name = Objettst.ToString
+                    NewLBL.Name = Objettst
                     Me.Controls.Add(NewLBL)
                 Case "IMG"
                     Dim Newimg As New PictureBox
-                    Newimg.Name = Objettst.ToString
+                    Newimg.Name = Objettst
                     Me.Controls.Add(Newimg)
                 Case "PIC"
                     Dim Newimg As New PictureBox
-                    Newimg.Name = Objettst.ToString
+                    Newimg.Name = Objettst
                     Me.Controls.Add(Newimg)
 
             End Select
@@ -268,14 +258,14 @@ Public Class Form1
             Dim Axe As Integer = 20
             Dim ord As Integer = 200
             Dim Valeur As String
-            Dim envoiAvecParam As New GerIni
+            Dim GestionIni As New GerIni
 
             ' Missing positions form one column at x 20, from y 200 in steps of 100 (20,200 then
             ' 20,300). They are written back as "Locationi<n>" with value "x,y;n", the form
             ' PositIma reads.
             For i = TabPositImaAppli.Count To LstFile.Items.Count
                 Valeur = Axe & "," & ord
-                envoiAvecParam.SetCle(PathIni, "LstAppli", "Locationi" & i.ToString, Valeur & ";" & i.ToString)
+                GestionIni.SetCle(PathIni, "LstAppli", "Locationi" & i.ToString, Valeur & ";" & i.ToString)
                 System.Array.Resize(Of String)(TabPositImaAppli, i + 1)
 
                 TabPositImaAppli(i) = Valeur
@@ -326,7 +316,7 @@ Public Class Form1
             ' The picture is the program folder's images subfolder plus the name up to its first
             ' dot plus "jpg". "Calc.exe*C:\Apps\Calc\" gives "C:\Apps\Calc\images\Calc.jpg", and
             ' "my.app.exe" gives "my.jpg".
-            ficime = TabData(1) & "images\" & LSet(TabData(0), InStr(TabData(0), ".")).ToString & "jpg"
+            ficime = TabData(1) & "images\" & LSet(TabData(0), InStr(TabData(0), ".")) & "jpg"
 
             With PBIMA(i) ' Images des Icons d'applications
 
@@ -437,8 +427,8 @@ Public Class Form1
         LstFile.EndUpdate()
 
         ' Subfolders are searched depth first, after the files of the current folder.
-        For Each Dossire As String In Directory.GetDirectories(PathBoucle) ' Récupère la liste des sous-dossiers
-            Liste_dossier(Dossire)
+        For Each SousDossier As String In Directory.GetDirectories(PathBoucle) ' Récupère la liste des sous-dossiers
+            Liste_dossier(SousDossier)
 
         Next
     End Sub
@@ -456,8 +446,6 @@ Public Class Form1
     ''' Explode. An empty or Nothing string gives one empty element.
     ''' </summary>
     Private Sub Explode(ByVal chaine As String, ByVal sep As String)
-        TabData = Nothing
-        TabData = New String(0) {}
         TabData = Split(chaine, sep)
 
     End Sub
