@@ -114,7 +114,7 @@ Public Class Form1
 
     Private Sub Read_pool()
         Dim objet As String
-        Dim rangtrtd As String = ""
+        Dim valeur As String = ""
         Dim stylepolice As FontStyle
         If Not File.Exists(PathIni) Then
             MessageBox.Show(PathIni & " Introuvable !")
@@ -126,7 +126,7 @@ Public Class Form1
                 Dim r As String = ""
                 Do
                     objet = ""
-                    rangtrtd = ""
+                    valeur = ""
                     s = sr.ReadLine()
                     ' Lines of two characters or fewer, and lines starting with "#", are skipped.
                     If Len(s) > 2 Then
@@ -143,72 +143,72 @@ Public Class Form1
                                 ' so lines must read "KEY = value" with one space before "=";
                                 ' "SIZE = 10,20" gives key "SIZE" and value "10,20".
                                 objet = Mid(s, 1, s.IndexOf("=") - 1)
-                                rangtrtd = Mid(s, s.IndexOf("=") + 2, Len(s))
+                                valeur = Mid(s, s.IndexOf("=") + 2, Len(s))
                             End If
-                            rangtrtd = rangtrtd.Trim
+                            valeur = valeur.Trim
                             If Not objet = "" Then
                                 If UCase(r) = "ME" Then
                                     Select Case UCase(objet)
                                         Case "LOCATION"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.Location = New Point(CInt(TabData(0)), CInt(TabData(1)))
                                         Case "SIZE"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.Size = New Size(CInt(TabData(0)), CInt(TabData(1)))
                                         Case "BACKCOLOR"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.BackColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
                                         Case "PICTURE"
-                                            CheminImage = PathImage & rangtrtd
+                                            CheminImage = PathImage & valeur
                                             If System.IO.File.Exists(CheminImage) Then
                                                 Me.BackgroundImage = System.Drawing.Image.FromFile(CheminImage)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         Case "DELAI"
-                                            TempsLatence = CInt(rangtrtd)
+                                            TempsLatence = CInt(valeur)
                                     End Select
                                 Else
                                     Select Case UCase(objet)
                                         Case "LOCATION"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.Controls().Item(r).Location = New Point(CInt(TabData(0)), CInt(TabData(1)))
                                         Case "SIZE"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.Controls().Item(r).Size = New Size(CInt(TabData(0)), CInt(TabData(1)))
                                         Case "BACKCOLOR"
                                             ' For controls, "0,0,0" means transparent rather than
                                             ' black.
-                                            If rangtrtd = "0,0,0" Then
+                                            If valeur = "0,0,0" Then
                                                 Me.Controls().Item(r).BackColor = Color.Transparent
                                             Else
                                                 ' The configured colour of LblEncour is kept so it
                                                 ' can be restored after the red foul colour or the
                                                 ' green free-ball colour has been shown.
-                                                If r = "LblEncour" Then MemoColEncourt = rangtrtd
-                                                Explode(rangtrtd, ",")
+                                                If r = "LblEncour" Then MemoColEncourt = valeur
+                                                Explode(valeur, ",")
                                                 Me.Controls().Item(r).BackColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
                                             End If
                                         Case "FORECOLOR"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             Me.Controls().Item(r).ForeColor = Color.FromArgb(CInt(TabData(0)), CInt(TabData(1)), CInt(TabData(2)))
                                             If UCase(r) = "LBLSCORE1" Then
-                                                ForcolNom1 = rangtrtd
+                                                ForcolNom1 = valeur
                                             ElseIf UCase(r) = "LBLSCORE2" Then
-                                                ForcolNom2 = rangtrtd
+                                                ForcolNom2 = valeur
                                             End If
                                         Case "TEXT"
                                             If r = "LblEcar" Then
-                                                Labelecar = rangtrtd
+                                                Labelecar = valeur
                                             ElseIf r = "LblRest" Then
-                                                Labelrest = rangtrtd
+                                                Labelrest = valeur
                                             End If
-                                            Me.Controls().Item(r).Text = rangtrtd
+                                            Me.Controls().Item(r).Text = valeur
                                         Case "TEXTFIN"
-                                            MemotxtFin = rangtrtd
+                                            MemotxtFin = valeur
                                         Case "TEXTFRM"
-                                            MemotxtFrm = rangtrtd
+                                            MemotxtFrm = valeur
                                         Case "FONT"
-                                            Explode(rangtrtd, ",")
+                                            Explode(valeur, ",")
                                             If UCase(TabData(2).Trim) = "GRAS" Then
                                                 stylepolice = FontStyle.Bold
                                             ElseIf UCase(TabData(2).Trim) = "NORMAL" Then
@@ -217,56 +217,56 @@ Public Class Form1
                                             Dim ff2 As New Font(TabData(0).Trim, CInt(TabData(1)), stylepolice)
                                             Me.Controls().Item(r).Font = ff2
                                         Case "VISIBLE"
-                                            Me.Controls().Item(r).Visible = CBool(rangtrtd)
+                                            Me.Controls().Item(r).Visible = CBool(valeur)
                                         Case "PICTURE"
-                                            If File.Exists(Cheminorg & "\" & rangtrtd) Then
-                                                Me.Controls.Item(r).BackgroundImage = System.Drawing.Image.FromFile(Cheminorg & "\" & rangtrtd)
+                                            If File.Exists(Cheminorg & "\" & valeur) Then
+                                                Me.Controls.Item(r).BackgroundImage = System.Drawing.Image.FromFile(Cheminorg & "\" & valeur)
                                                 Me.Controls.Item(r).BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         Case "NBVALSET"
-                                            NbSet = rangtrtd
+                                            NbSet = valeur
                                         Case "FONTSCOREPNLS"
-                                            FonColPnls = rangtrtd
+                                            FonColPnls = valeur
                                         Case "BACKCOLORPNLS"
-                                            BckColPnls = rangtrtd
+                                            BckColPnls = valeur
                                         Case "LOCATIONCLAVIER"
-                                            LocPnlClavier = rangtrtd
+                                            LocPnlClavier = valeur
                                         Case "SIZECLAVIER"
-                                            SizPnlClavier = rangtrtd
+                                            SizPnlClavier = valeur
                                         Case "IMAGE1"
-                                            ListeImages(1) = rangtrtd
+                                            ListeImages(1) = valeur
                                         Case "IMAGE2"
-                                            ListeImages(2) = rangtrtd
+                                            ListeImages(2) = valeur
                                         Case "IMAGE3"
-                                            ListeImages(3) = rangtrtd
+                                            ListeImages(3) = valeur
                                         Case "IMAGE4"
-                                            ListeImages(4) = rangtrtd
+                                            ListeImages(4) = valeur
                                         Case "IMAGE5"
-                                            ListeImages(5) = rangtrtd
+                                            ListeImages(5) = valeur
                                         Case "IMAGE6"
-                                            ListeImages(6) = rangtrtd
+                                            ListeImages(6) = valeur
                                         Case "IMAGE7"
-                                            ListeImages(7) = rangtrtd
+                                            ListeImages(7) = valeur
                                         Case "IMAGENOFREE"
-                                            ListeImages(8) = rangtrtd
+                                            ListeImages(8) = valeur
                                         Case "IMAGEFAUTE"
-                                            ListeImages(9) = rangtrtd
+                                            ListeImages(9) = valeur
                                         Case "IMAGESLACH"
-                                            ListeImages(10) = rangtrtd
+                                            ListeImages(10) = valeur
                                         Case "IMAGECLEAR"
-                                            ListeImages(11) = rangtrtd
+                                            ListeImages(11) = valeur
                                         Case "IMAGEETOI"
-                                            ListeImages(12) = rangtrtd
+                                            ListeImages(12) = valeur
                                         Case "IMAGEMOIN"
-                                            ListeImages(13) = rangtrtd
+                                            ListeImages(13) = valeur
                                         Case "IMAGEPLUS"
-                                            ListeImages(14) = rangtrtd
+                                            ListeImages(14) = valeur
                                         Case "IMAGEVALID2"
-                                            ListeImages(15) = rangtrtd
+                                            ListeImages(15) = valeur
                                         Case "IMAGEABAND"
-                                            ListeImages(18) = rangtrtd
+                                            ListeImages(18) = valeur
                                         Case "IMAGEFREE"
-                                            ListeImages(19) = rangtrtd
+                                            ListeImages(19) = valeur
                                     End Select
                                 End If
                             End If
