@@ -120,11 +120,11 @@ Partial Public Class Form1
         Try
             Using sr As IO.StreamReader = IO.File.OpenText(PathIni)
                 Dim ligne As String
-                Dim CptObjet As String = ""
+                Dim Cle As String = ""
                 Dim Proprio As String = ""
                 Dim valeur As String = ""
                 Do
-                    CptObjet = ""
+                    Cle = ""
                     valeur = ""
 
                     ligne = sr.ReadLine()
@@ -144,20 +144,20 @@ Partial Public Class Form1
                                 ' = 10,20" the "=" is at index 5, the key is Mid(1, 4) = "Size"
                                 ' and the value starts at position 7. Without the spaces, both the
                                 ' key and the value lose a character.
-                                CptObjet = Mid(ligne, 1, ligne.IndexOf("=") - 1)
+                                Cle = Mid(ligne, 1, ligne.IndexOf("=") - 1)
                                 ' A non-comment line without "=" makes Mid throw here. The Catch
                                 ' below then abandons the rest of the file, so settings after that
                                 ' line are not applied.
                                 valeur = Mid(ligne, ligne.IndexOf("=") + 2, Len(ligne))
                             End If
                             valeur = valeur.Trim
-                            If CptObjet <> "" Then
+                            If Cle <> "" Then
                                 ' The section "ME" styles the form itself. Any other section name
                                 ' is looked up in Me.Controls, so it can only reach controls
                                 ' placed directly on the form, not those inside PnlParam or the
                                 ' keypad panels.
                                 If UCase(Proprio) = "ME" Then
-                                    Select Case UCase(CptObjet)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
                                             Explode(valeur, ",")
                                             Me.Location = New System.Drawing.Point(CInt(TabData(0)), CInt(TabData(1)))
@@ -186,7 +186,7 @@ Partial Public Class Form1
                                         Case Else
                                     End Select
                                 Else
-                                    Select Case UCase(CptObjet)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
                                             Explode(valeur, ",")
                                             Me.Controls(Proprio).Location = New System.Drawing.Point(CInt(TabData(0)), CInt(TabData(1)))
