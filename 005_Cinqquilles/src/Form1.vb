@@ -1021,7 +1021,6 @@ Partial Public Class Form1
     Private Sub ClavierSTD()
         Dim nbcol As Integer = 4 ' #################################################
         Dim nblign As Integer = 6 ' ### a ne pas modifier la valeur de ces var ###
-        Dim ImNo2 As Integer = 0  ' ### c'est la valeur de l'index de ListeImages### 
         Dim WidSep As Integer = 5 ' largeur separateur
         Dim absc As Integer
         Dim ordo As Integer ' #################################################
