@@ -387,7 +387,6 @@ Public Class Form1
     Private Sub Liste_dossier(ByVal PathBoucle As String)
 
         Dim Dossier As DirectoryInfo = My.Computer.FileSystem.GetDirectoryInfo(PathBoucle)
-        Dim Dossiers() As DirectoryInfo = Dossier.GetDirectories()
 
         Dim Fichiers() As FileInfo = Dossier.GetFiles()
         Dim Rencontre As Boolean
