@@ -16,7 +16,6 @@ Public Class Form1
   ''' </summary>
   Private ReadOnly osk As String = "C:\Windows\System32\osk.exe"
 
-  Shared Property TxtFile As String
   Shared Property IniFile As String
   Shared Property PathImage As String
   Shared Property PathIni As String
@@ -30,8 +29,6 @@ Public Class Form1
   Dim Sttrig As String
   Dim Sttrig2 As String
   Dim i As Integer
-  Dim j As Integer
-  Dim Ekipe As Integer
   Dim JoueurEnCours As Integer
   Dim ModJeuActif() As Integer
   ''' <summary>
@@ -56,7 +53,6 @@ Public Class Form1
   Dim NbDecimales() As Integer
   Dim IndCbo() As Integer
   Dim TempsLatence As Integer
-  Dim EvoScor As Integer
   Dim SerieComposee As String
   ''' <summary>
   ''' Number of players per team, used as the slot count when swapping.
@@ -64,7 +60,6 @@ Public Class Form1
   Protected Friend Const Repetmax = 3
   Dim Trigger5 As Integer
   Dim CompteurLatence As Integer
-  Private Const ArrMar As Boolean = True
   Dim ModifNom As Boolean
   Dim MemoModif As String
   Dim FormatMoy() As String
@@ -77,7 +72,6 @@ Public Class Form1
   Dim Finish As Integer
   Dim FlagFinish As Boolean
   Dim MemodeuxFin As Boolean
-  Dim NombreReprises As Integer
   Protected Friend Const NbRepMax = 5
 
   Dim AppliEnr As Boolean
@@ -198,11 +192,10 @@ Public Class Form1
       Else
 
         Using sr As StreamReader = File.OpenText(IniFile)
-          Dim S, SName, SValue, Basel As String
-          Dim Argument As String
+          Dim S, SName, SValue, Section As String
           SName = ""
           SValue = ""
-          Basel = ""
+          Section = ""
 
           Do
             SName = ""
@@ -220,7 +213,7 @@ Public Class Form1
 
                   ' IndexOf is 0-based and Mid is 1-based. For "[ME]", IndexOf("]") is 3, so
                   ' Mid(S, 2, 2) gives "ME".
-                  Basel = Mid(S, 2, S.IndexOf("]") - 1)
+                  Section = Mid(S, 2, S.IndexOf("]") - 1)
                   'si c'est du texte le label
                 Else
 
@@ -235,10 +228,9 @@ Public Class Form1
 
                 If SName <> "" Then
                   ' Form
-                  If UCase(Basel) = "ME" Then
+                  If UCase(Section) = "ME" Then
 
-                    Argument = UCase(SName)
-                    Select Case Argument
+                    Select Case UCase(SName)
 
                       Case "LOCATION"
 
@@ -281,16 +273,15 @@ Public Class Form1
 
                   Else
 
-                    Argument = UCase(SName)
-                    Select Case Argument
+                    Select Case UCase(SName)
 
                       Case "LOCATION"
                         Explode(SValue, ",")
-                        Me.Controls(Basel).Location = New Point(TabData(0), TabData(1))
+                        Me.Controls(Section).Location = New Point(TabData(0), TabData(1))
 
                       Case "SIZE"
                         Explode(SValue, ",")
-                        Me.Controls(Basel).Size = New Size(TabData(0), TabData(1))
+                        Me.Controls(Section).Size = New Size(TabData(0), TabData(1))
 
                       Case "BORDERSTYLE"
 
@@ -298,18 +289,18 @@ Public Class Form1
 
                       Case "FORECOLOR"
                         Explode(SValue, ",")
-                        Me.Controls(Basel).ForeColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
+                        Me.Controls(Section).ForeColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
 
                       Case "BACKCOLOR"
 
                         ' "0,0,0" is read as transparent, so true black cannot be set as a
                         ' background here.
                         If SValue.Trim = "0,0,0" Then
-                          Me.Controls(Basel).BackColor = Color.Transparent
+                          Me.Controls(Section).BackColor = Color.Transparent
                         Else
                           ' Couleur de fond
                           Explode(SValue.Trim, ",")
-                          Me.Controls(Basel).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
+                          Me.Controls(Section).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                         End If
 
                       Case "BACKCOLOR1"
@@ -334,7 +325,7 @@ Public Class Form1
                         FCC = SValue.Trim
 
                       Case "TEXT"
-                        Controls(Basel).Text = SValue
+                        Controls(Section).Text = SValue
                       Case "FONT"
                         Dim PoliceTexte As Font
                         Dim StyleTexte As FontStyle
@@ -347,22 +338,22 @@ Public Class Form1
                         End If
 
                         PoliceTexte = New Font(TabData(0).Trim, CInt(TabData(1)), StyleTexte)
-                        Me.Controls(Basel).Font = PoliceTexte
+                        Me.Controls(Section).Font = PoliceTexte
 
                         ' The font of LblScore1 is also copied to the control named ScoreModif.
-                        If UCase(Basel) = "LBLSCORE1" Then
+                        If UCase(Section) = "LBLSCORE1" Then
                           Me.Controls("ScoreModif").Font = PoliceTexte
                         End If
 
                     ' Gestion visibilité
                       Case "VISIBLE"
-                        Me.Controls(Basel).Visible = CBool(SValue)
+                        Me.Controls(Section).Visible = CBool(SValue)
 
                       Case "PICTURE"
 
                         If File.Exists(Cheminorg & "\" & SValue) Then
-                          Me.Controls(Basel).BackgroundImage = Image.FromFile(Cheminorg & "\" & SValue)
-                          Me.Controls(Basel).BackgroundImageLayout = ImageLayout.Stretch
+                          Me.Controls(Section).BackgroundImage = Image.FromFile(Cheminorg & "\" & SValue)
+                          Me.Controls(Section).BackgroundImageLayout = ImageLayout.Stretch
                         End If
 
                       Case "MOD"
@@ -1149,7 +1140,6 @@ Public Class Form1
   ''' </summary>
   Public Sub Explode(ByVal chaine As String, ByVal sep As String)
 
-    ReDim TabData(0)
     TabData = Split(chaine, sep, , CompareMethod.Binary)
 
   End Sub
