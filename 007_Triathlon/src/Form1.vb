@@ -856,13 +856,13 @@ Public Class Form1
         Exit Sub
       End If
 
-      Dim Chab As Integer
+      Dim ScoreCorrige As Integer
       Dim Sco2Bak As Integer
 
       If Controls("LblCorrige").Text = "" Or Controls("LblCorrige").Text = "?" Then
         Controls("LblCorrige").Text = "0"
       End If
-      Chab = CUShort(Controls("LblCorrige").Text)
+      ScoreCorrige = CUShort(Controls("LblCorrige").Text)
       Sco2Bak = CUShort(Controls("LblSco" & Corrige).Text)
       Dim RangJ As Integer = CInt(Mid(Corrige, 2, 1))
       Dim Joueur As Integer = CInt(Mid(Corrige, 1, 1))
@@ -879,14 +879,14 @@ Public Class Form1
         ' If the corrected score is above the distance of the active mode, the label keeps its old
         ' value.
         If ModJeuActif(JoueurEnCours) = RangJ Then
-          If Chab > Maxi Then
+          If ScoreCorrige > Maxi Then
             LblCorrige.Text = Controls("LblSco" & Corrige).Text
           Else
           End If
 
         ElseIf ModJeuActif(JoueurEnCours) > RangJ Then
 
-          If Chab < CUShort(Controls("LblDist" & Corrige).Text) Then
+          If ScoreCorrige < CUShort(Controls("LblDist" & Corrige).Text) Then
           Else
           End If
           ' Correcting a mode that was already finished sends that team back to the previous mode.
@@ -897,7 +897,7 @@ Public Class Form1
       Else 'if joueurcartenotactif
 
         If ModJeuActif(Joueur) = RangJ Then
-          If Chab > CUShort(Controls("LblDist" & Corrige).Text) Then
+          If ScoreCorrige > CUShort(Controls("LblDist" & Corrige).Text) Then
             LblCorrige.Text = Controls("LblSco" & Corrige).Text
           Else
           End If
@@ -905,7 +905,7 @@ Public Class Form1
         ElseIf ModJeuActif(Joueur) > RangJ Then
           ' For the team not playing, a corrected score below the distance reopens that mode, and
           ' the next mode's score is reset to "00".
-          If Chab < CUShort(Controls("LblDist" & Corrige).Text) Then
+          If ScoreCorrige < CUShort(Controls("LblDist" & Corrige).Text) Then
             Dim s6 As String = Joueur.ToString & (CInt(Mid(Corrige, 2, 1)) + 1).ToString
             Controls("LblSco" & s6).Text = "00"
           Else
@@ -1237,7 +1237,7 @@ Public Class Form1
       Exit Sub
     End If
 
-    Dim a As Long
+    Dim OldValue As Long
     ' The presence of this folder is the test for 64-bit Windows. There, a 32-bit process sees
     ' System32 redirected, so osk.exe would not be found unless redirection is turned off.
     If Directory.Exists("C:\Program Files (x86)") Then
@@ -1245,10 +1245,10 @@ Public Class Form1
       ' Redirection is switched back on right after the start so that later file access in this
       ' thread is not affected. If disabling fails, the keyboard does not start but ImgClavier is
       ' still shown.
-      If Wow64DisableWow64FsRedirection(a) Then
+      If Wow64DisableWow64FsRedirection(OldValue) Then
 
         Process.Start(osk)
-        Wow64EnableWow64FsRedirection(a)
+        Wow64EnableWow64FsRedirection(OldValue)
 
       End If
 
