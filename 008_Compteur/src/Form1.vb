@@ -47,7 +47,6 @@ Public Class Form1
     Protected Friend Const Formatmoy2 = "{0:0.00}"
     Protected Friend Const Formatmoy3 = "{0:0.000}"
     Public Shared Property TxtFile() As String
-    Public Shared Property IniFile() As String
     Public Shared Property PathImage() As String
     Public Shared Property PathIni() As String
     Public Shared Property PathFlag() As String
@@ -63,8 +62,6 @@ Public Class Form1
     Dim TanEchauff As Integer
     Dim DecomptEchauff As Integer
     Dim NbTempsEchau As String
-    Protected Friend Const Progresse As Integer = 30
-    Protected Friend Const Repetmax As Integer = 3
     ''' <summary>
     ''' Innings allowed in demonstration mode.
     ''' </summary>
@@ -72,7 +69,6 @@ Public Class Form1
     Dim AppliEnr As Boolean
     Dim ReInitZero As Boolean
     Dim Trigger5 As Integer
-    Const ArrMar As Boolean = True
     Dim NbJoueurs As Integer
     Dim KelNomClic As String
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -179,9 +175,9 @@ Public Class Form1
 
         Imagesel = 0
         CboFlag.Items.Clear()
-        Dim Dd As New IO.DirectoryInfo(PathFlag)
-        Dim Ary As IO.FileInfo() = Dd.GetFiles()
-        For Each ff As IO.FileInfo In Ary
+        Dim DossierFlag As New IO.DirectoryInfo(PathFlag)
+        Dim Fichiers As IO.FileInfo() = DossierFlag.GetFiles()
+        For Each ff As IO.FileInfo In Fichiers
             CboFlag.Items.Add(ff.Name)
         Next
         ' The Flag folder must hold at least one file, or this index is out of range.
@@ -300,7 +296,6 @@ Public Class Form1
     End Sub
 
     Private Sub Read_pool()
-        Dim lbl As New Label
         Dim Sttrvar As String
         Dim Sttrval As String
         Dim Stmenu As String
@@ -1258,9 +1253,6 @@ Public Class Form1
     ''' once.
     ''' </summary>
     Public Sub Explode(ByVal chaine As String, ByVal sep As String)
-        Erase TabData
-        ReDim TabData(0)
-
         TabData = Split(chaine, sep)
     End Sub
 
@@ -1355,8 +1347,6 @@ Public Class Form1
         If Trigger5 = 2 Then
             Trigger5 = 0
             Timer5.Enabled = False
-
-            Dim OS64 As Boolean = True
 
             ' The scores are reset before the shutdown is requested.
             Init()
