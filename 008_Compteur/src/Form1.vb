@@ -296,9 +296,9 @@ Public Class Form1
     End Sub
 
     Private Sub Read_pool()
-        Dim Sttrvar As String
-        Dim Sttrval As String
-        Dim Stmenu As String
+        Dim Cle As String
+        Dim Valeur As String
+        Dim Section As String
         Dim Style As FontStyle
 
         Try
@@ -310,14 +310,14 @@ Public Class Form1
 
             Using monbuffer As IO.StreamReader = File.OpenText(TxtFile)
                 Dim line As String
-                Sttrvar = ""
-                Stmenu = ""
-                Sttrval = ""
+                Cle = ""
+                Section = ""
+                Valeur = ""
                 Do
 
                     ' Cleared on every line so that a section header applies no setting.
-                    Sttrvar = ""
-                    Sttrval = ""
+                    Cle = ""
+                    Valeur = ""
                     line = monbuffer.ReadLine()
 
                     ' Lines of two characters or fewer are skipped, as are lines starting with
@@ -329,136 +329,136 @@ Public Class Form1
                             If Mid(line, 1, 1) = "[" Then
                                 ' Mid is 1-based and IndexOf 0-based. For "[LblScore1]",
                                 ' IndexOf("]") is 10, so Mid(line, 2, 9) gives "LblScore1".
-                                Stmenu = Mid(line, 2, line.IndexOf("]") - 1)
+                                Section = Mid(line, 2, line.IndexOf("]") - 1)
                             Else
                                 ' For "Size=53,16", IndexOf("=") is 4, giving the key "Size" and
                                 ' the value "53,16". A space before "=" is trimmed off the key.
-                                Sttrvar = Mid(line, 1, line.IndexOf("=")).Trim
-                                Sttrval = Mid(line, line.IndexOf("=") + 2, Len(line))
+                                Cle = Mid(line, 1, line.IndexOf("=")).Trim
+                                Valeur = Mid(line, line.IndexOf("=") + 2, Len(line))
                             End If
-                            If Sttrvar <> "" Then
-                                If UCase(Stmenu) = "ME" Then
+                            If Cle <> "" Then
+                                If UCase(Section) = "ME" Then
 
-                                    Select Case UCase(Sttrvar)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
-                                            Explode(Sttrval, ",")
+                                            Explode(Valeur, ",")
                                             Me.Location = New Point(TabData(0), TabData(1))
                                         Case "SIZE"
-                                            Explode(Sttrval, ",")
+                                            Explode(Valeur, ",")
                                             Me.Size = New Size(TabData(0), TabData(1))
 
                                         Case "BACKCOLOR"
-                                            Explode(Sttrval, ",")
+                                            Explode(Valeur, ",")
                                             Me.BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
 
                                         Case "PICTURE"
-                                            Sttrig = Cheminorg & "\" & Sttrval
+                                            Sttrig = Cheminorg & "\" & Valeur
                                             If File.Exists(Sttrig) Then
                                                 Me.BackgroundImage = Image.FromFile(Sttrig)
                                                 Me.BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                         ' DELAI is in seconds, since Timer1 ticks every 1000 ms.
                                         Case "DELAI"
-                                            TempsLatence = Sttrval
+                                            TempsLatence = Valeur
                                         Case "MODEEVOLUTION"
-                                            EvoScor = Sttrval
+                                            EvoScor = Valeur
                                         Case "TMPOHOT"
                                             ' TMPOHOT is a comma list of warm-up durations in
                                             ' seconds.
-                                            NbTempsEchau = Sttrval
+                                            NbTempsEchau = Valeur
                                     End Select
                                 Else
-                                    Select Case UCase(Sttrvar)
+                                    Select Case UCase(Cle)
                                         Case "LOCATION"
-                                            Explode(Sttrval, ",")
-                                            Me.Controls(Stmenu).Location = New Point(TabData(0), TabData(1))
+                                            Explode(Valeur, ",")
+                                            Me.Controls(Section).Location = New Point(TabData(0), TabData(1))
                                         Case "SIZE"
-                                            Explode(Sttrval, ",")
-                                            Me.Controls(Stmenu).Size = New Size(TabData(0), TabData(1))
+                                            Explode(Valeur, ",")
+                                            Me.Controls(Section).Size = New Size(TabData(0), TabData(1))
                                         Case "BORDERSTYLE"
-                                            If Me.Controls(Stmenu).Name = "InfoTitre1" Then
-                                                If Sttrval = "None" Then InfoTitre1.BorderStyle = BorderStyle.None
-                                                If Sttrval = "FixedSingle" Then InfoTitre1.BorderStyle = BorderStyle.FixedSingle
-                                                If Sttrval = "Fixed3D" Then InfoTitre1.BorderStyle = BorderStyle.Fixed3D
+                                            If Me.Controls(Section).Name = "InfoTitre1" Then
+                                                If Valeur = "None" Then InfoTitre1.BorderStyle = BorderStyle.None
+                                                If Valeur = "FixedSingle" Then InfoTitre1.BorderStyle = BorderStyle.FixedSingle
+                                                If Valeur = "Fixed3D" Then InfoTitre1.BorderStyle = BorderStyle.Fixed3D
                                             End If
-                                            If Me.Controls(Stmenu).Name = "InfoTitre2" Then
-                                                If Sttrval = "None" Then InfoTitre2.BorderStyle = BorderStyle.None
-                                                If Sttrval = "FixedSingle" Then InfoTitre2.BorderStyle = BorderStyle.FixedSingle
-                                                If Sttrval = "Fixed3D" Then InfoTitre2.BorderStyle = BorderStyle.Fixed3D
+                                            If Me.Controls(Section).Name = "InfoTitre2" Then
+                                                If Valeur = "None" Then InfoTitre2.BorderStyle = BorderStyle.None
+                                                If Valeur = "FixedSingle" Then InfoTitre2.BorderStyle = BorderStyle.FixedSingle
+                                                If Valeur = "Fixed3D" Then InfoTitre2.BorderStyle = BorderStyle.Fixed3D
                                             End If
-                                            If Me.Controls(Stmenu).Name = "InfoTitre3" Then
-                                                If Sttrval = "None" Then InfoTitre3.BorderStyle = BorderStyle.None
-                                                If Sttrval = "FixedSingle" Then InfoTitre3.BorderStyle = BorderStyle.FixedSingle
-                                                If Sttrval = "Fixed3D" Then InfoTitre3.BorderStyle = BorderStyle.Fixed3D
+                                            If Me.Controls(Section).Name = "InfoTitre3" Then
+                                                If Valeur = "None" Then InfoTitre3.BorderStyle = BorderStyle.None
+                                                If Valeur = "FixedSingle" Then InfoTitre3.BorderStyle = BorderStyle.FixedSingle
+                                                If Valeur = "Fixed3D" Then InfoTitre3.BorderStyle = BorderStyle.Fixed3D
                                             End If
 
                                         Case "TEXTALIGN"
-                                            If Me.Controls(Stmenu).Name = "InfoTitre1" Then
-                                                If Sttrval = "Left" Then
+                                            If Me.Controls(Section).Name = "InfoTitre1" Then
+                                                If Valeur = "Left" Then
                                                     InfoTitre1.TextAlign = ContentAlignment.TopLeft
-                                                ElseIf Sttrval = "Right" Then
+                                                ElseIf Valeur = "Right" Then
                                                     InfoTitre1.TextAlign = ContentAlignment.TopRight
-                                                ElseIf Sttrval = "Center" Then
+                                                ElseIf Valeur = "Center" Then
                                                     InfoTitre1.TextAlign = ContentAlignment.TopCenter
                                                 End If
                                             End If
 
-                                            If Me.Controls(Stmenu).Name = "InfoTitre2" Then
-                                                If Sttrval = "Left" Then
+                                            If Me.Controls(Section).Name = "InfoTitre2" Then
+                                                If Valeur = "Left" Then
                                                     InfoTitre2.TextAlign = ContentAlignment.TopLeft
-                                                ElseIf Sttrval = "Right" Then
+                                                ElseIf Valeur = "Right" Then
                                                     InfoTitre2.TextAlign = ContentAlignment.TopRight
-                                                ElseIf Sttrval = "Center" Then
+                                                ElseIf Valeur = "Center" Then
                                                     InfoTitre2.TextAlign = ContentAlignment.TopCenter
                                                 End If
                                             End If
 
-                                            If Me.Controls(Stmenu).Name = "InfoTitre3" Then
-                                                If Sttrval = "Left" Then
+                                            If Me.Controls(Section).Name = "InfoTitre3" Then
+                                                If Valeur = "Left" Then
                                                     InfoTitre3.TextAlign = ContentAlignment.TopLeft
-                                                ElseIf Sttrval = "Right" Then
+                                                ElseIf Valeur = "Right" Then
                                                     InfoTitre3.TextAlign = ContentAlignment.TopRight
-                                                ElseIf Sttrval = "Center" Then
+                                                ElseIf Valeur = "Center" Then
                                                     InfoTitre3.TextAlign = ContentAlignment.TopCenter
                                                 End If
                                             End If
                                         Case "BACKCOLOR"
                                             ' "0,0,0" means transparent here, not black.
-                                            If Sttrval.Trim = "0,0,0" Then
-                                                Me.Controls(Stmenu).BackColor = Color.Transparent
+                                            If Valeur.Trim = "0,0,0" Then
+                                                Me.Controls(Section).BackColor = Color.Transparent
                                             Else
-                                                Explode(Sttrval.Trim, ",")
-                                                Me.Controls(Stmenu).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
+                                                Explode(Valeur.Trim, ",")
+                                                Me.Controls(Section).BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                             End If
                                         Case "BACKCOLOR0"
-                                            BCF = Sttrval.Trim
+                                            BCF = Valeur.Trim
                                         Case "BACKCOLOR1"
-                                            BC1 = Sttrval.Trim
+                                            BC1 = Valeur.Trim
                                         Case "BACKCOLOR2"
-                                            BC2 = Sttrval.Trim
+                                            BC2 = Valeur.Trim
                                         Case "BACKCOLOR3"
-                                            BC3 = Sttrval.Trim
+                                            BC3 = Valeur.Trim
                                         Case "FORECOLOR"
-                                            Explode(Sttrval, ",")
-                                            Me.Controls(Stmenu).ForeColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
+                                            Explode(Valeur, ",")
+                                            Me.Controls(Section).ForeColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
                                         Case "TEXT"
-                                            Me.Controls(Stmenu).Text = Sttrval
-                                            If UCase(Stmenu) = "LBLSET1" Then MemoLblSet1 = Sttrval
-                                            If UCase(Stmenu) = "LBLSET2" Then MemoLblSet2 = Sttrval
-                                            If UCase(Stmenu) = "LBLSET3" Then MemoLblSet3 = Sttrval
+                                            Me.Controls(Section).Text = Valeur
+                                            If UCase(Section) = "LBLSET1" Then MemoLblSet1 = Valeur
+                                            If UCase(Section) = "LBLSET2" Then MemoLblSet2 = Valeur
+                                            If UCase(Section) = "LBLSET3" Then MemoLblSet3 = Valeur
 
-                                            If Me.Controls(Stmenu).Name = "LblMoyenne1" Then
+                                            If Me.Controls(Section).Name = "LblMoyenne1" Then
                                                 ' The text given to LblMoyenne1 chooses the format:
                                                 ' "0,00" selects two decimals (ModMoy 1), anything
                                                 ' else three.
-                                                If Sttrval = "0,00" Then
+                                                If Valeur = "0,00" Then
                                                     ModMoy = 1
                                                 Else
                                                     ModMoy = 2
                                                 End If
                                             End If
                                         Case "FONT"
-                                            Explode(Sttrval, ",")
+                                            Explode(Valeur, ",")
 
                                             ' FONT is "family,size,GRAS|NORMAL"; any other third
                                             ' field keeps the previous Style.
@@ -469,20 +469,20 @@ Public Class Form1
                                             End If
 
                                             Dim fnt As New Font(TabData(0).Trim, CInt(TabData(1)), Style)
-                                            Me.Controls(Stmenu).Font = fnt
+                                            Me.Controls(Section).Font = fnt
                                             ' ScoreModif takes LblScore1's font so the edit box
                                             ' matches the score it covers.
-                                            If UCase(Stmenu) = "LBLSCORE1" Then Me.Controls("ScoreModif").Font = fnt
+                                            If UCase(Section) = "LBLSCORE1" Then Me.Controls("ScoreModif").Font = fnt
 
                                         Case "VISIBLE"
                                             ' The value must convert to Boolean, for example
                                             ' "True" or "False".
-                                            Me.Controls(Stmenu).Visible = Sttrval
+                                            Me.Controls(Section).Visible = Valeur
 
                                         Case "PICTURE"
-                                            If File.Exists(Cheminorg & "\" & Sttrval) Then
-                                                Me.Controls(Stmenu).BackgroundImage = Image.FromFile(Cheminorg & "\" & Sttrval)
-                                                Me.Controls(Stmenu).BackgroundImageLayout = ImageLayout.Stretch
+                                            If File.Exists(Cheminorg & "\" & Valeur) Then
+                                                Me.Controls(Section).BackgroundImage = Image.FromFile(Cheminorg & "\" & Valeur)
+                                                Me.Controls(Section).BackgroundImageLayout = ImageLayout.Stretch
                                             End If
                                     End Select
                                 End If
