@@ -497,7 +497,7 @@ Public Class Form1
     End Sub
 
     Private Sub DessinCadre()
-        Dim Wnoir As String = "0,0,0"
+        Dim Couleur As String = "0,0,0"
         For I As UInt32 = 1 To 3
             Sttrig = I.ToString.Trim
             With Me.Controls("LblScorecadre" & Sttrig)
@@ -512,15 +512,15 @@ Public Class Form1
 
                 Select Case I
                     Case 1
-                        Wnoir = BC1
+                        Couleur = BC1
                     Case 2
-                        Wnoir = BC2
+                        Couleur = BC2
                     Case 3
-                        Wnoir = BC3
+                        Couleur = BC3
                 End Select
 
                 ' BC1 to BC3 come from the BACKCOLOR1 to BACKCOLOR3 keys and must be "r,g,b".
-                Explode(Wnoir, ",")
+                Explode(Couleur, ",")
                 .BackColor = Color.FromArgb(TabData(0), TabData(1), TabData(2))
             End With
         Next
@@ -1282,8 +1282,8 @@ Public Class Form1
 
     Private Sub KeyClosing()
         Dim proc As Process
-        Dim Pig() As Process = Process.GetProcessesByName("osk")
-        For Each proc In Pig
+        Dim ProcessList() As Process = Process.GetProcessesByName("osk")
+        For Each proc In ProcessList
             ' Closes every process named osk, compared without regard to case.
             If String.Compare(proc.ProcessName, "osk", True) = 0 Then
                 proc.Kill()
